@@ -1,0 +1,61 @@
+Partial Class frm横越流式_詳細入力
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SintouPT13 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT12 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT11 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT10 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT09 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT08 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT07 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT06 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT05 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT04 As System.Windows.Forms.TextBox
+    Friend WithEvents SintouPT03 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents SintouHWL As System.Windows.Forms.Label
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Fs7 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents Sheet7 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPL03 As System.Windows.Forms.Label
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents HoryuPT02 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL01 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPL02 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT01 As System.Windows.Forms.TextBox
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox27 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox26 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+    Friend WithEvents HoryuPL13 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT10 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL10 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT09 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL09 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox11 As System.Windows.Forms.CheckBox
+    Friend WithEvents HoryuPT08 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL08 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT06 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL06 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT05 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL05 As System.Windows.Forms.Label
+    Friend WithEvents HoryuPT04 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPT03 As System.Windows.Forms.TextBox
+    Friend WithEvents HoryuPL04 As System.Windows.Forms.Label
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+
+End Class
