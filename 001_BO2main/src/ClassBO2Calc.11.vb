@@ -942,4 +942,26 @@ Partial Public Class ClassBO2Calc
     End Class
 #End Region
 
+    ''' <summary>
+    ''' 解析結果の行を時刻 TargetTime で探す条件
+    ''' </summary>
+    Friend Class TargetTimeFilter
+        Public TargetTime As Long
+        Public Function IsBosaiAtTargetTime(ByVal row As ClsBo2AnaData.ClsAnaBosaiCyosetu) As Boolean
+            Return row.Time = TargetTime
+        End Function
+        Public Function IsBosaiAtTargetTimeAlt(ByVal row As ClsBo2AnaData.ClsAnaBosaiCyosetu) As Boolean
+            Return row.Time = TargetTime
+        End Function
+        Public Function IsBosaiAtTargetTimeCheck(ByVal row As ClsBo2AnaData.ClsAnaBosaiCyosetu) As Boolean
+            Return row.Time = TargetTime
+        End Function
+        Public Function IsSintoAtTargetTime(ByVal row As ClsBo2AnaData.ClsAnaSintoRyuiki) As Boolean
+            Return row.Time = TargetTime
+        End Function
+        Public Function IsAllRunoffAtTargetTime(ByVal row As ClsBo2AnaData.ClsAnaAllRyusyutuiki) As Boolean
+            Return row.Time = TargetTime
+        End Function
+    End Class
+
 End Class

@@ -444,4 +444,18 @@ Partial Public Class ClassBO2Calc
         IntegrateFlow = wC
     End Function
 
+    ''' <summary>
+    ''' 開口部全体が水没したときのオリフィスの流量係数（水深から求める）
+    ''' 収縮係数 0.61 の潜り流出 Q = Cc・a・B・√(2g・H/(1+Cc・a/H)) を、開口中心までの水頭で表した係数
+    ''' </summary>
+    ''' <param name="d">水位（基準高から）</param>
+    ''' <param name="k">開口下端（基準高から）</param>
+    ''' <param name="zDL">開口高</param>
+    Private Shared Function et(ByVal d As Double, ByVal k As Double, ByVal zDL As Double) As Double
+        Const Cc As Double = 0.61
+        Dim h As Double = d - k
+        If h <= zDL Then Return 0.6
+        Return Cc * Math.Sqrt(h / ((1.0# + Cc * zDL / h) * (h - 0.5 * zDL)))
+    End Function
+
 End Class

@@ -1340,6 +1340,38 @@ Partial Public Class ClassBO2Calc
 			End With
 		End Sub
 		
+		'進捗表示（frmProgress）の操作
+		Friend Shared Sub ShowControl(ByVal control As Control)
+			control.Show()
+		End Sub
+		Friend Shared Sub SetFormStartPosition(ByVal form As Form, ByVal position As FormStartPosition)
+			form.StartPosition = position
+		End Sub
+		Friend Shared Sub SetFormTopMost(ByVal form As Form, ByVal value As Boolean)
+			form.TopMost = value
+		End Sub
+		Friend Shared Sub SetControlVisible(ByVal control As Control, ByVal value As Boolean)
+			control.Visible = value
+		End Sub
+		Friend Shared Sub SetProgressMinimum(ByVal bar As ProgressBar, ByVal value As Integer)
+			bar.Minimum = value
+		End Sub
+		Friend Shared Sub SetProgressMaximum(ByVal bar As ProgressBar, ByVal value As Integer)
+			bar.Maximum = value
+		End Sub
+		Friend Shared Sub SetProgressValue(ByVal bar As ProgressBar, ByVal value As Integer)
+			bar.Value = value
+		End Sub
+		Friend Shared Sub SetProgressValue2(ByVal bar As ProgressBar, ByVal value As Integer)
+			bar.Value = value
+		End Sub
+		Friend Shared Sub RefreshControl(ByVal control As Control)
+			control.Refresh()
+		End Sub
+		Friend Shared Sub DisposeComponent(ByVal component As IDisposable)
+			component.Dispose()
+		End Sub
+		
 	End Class
 	
 End Class

@@ -47,13 +47,13 @@ Partial Public Class ClassBO2Calc
                             ' Continue time is the last hydrograph time divided by 60. Step
                             ' time is read from the second point, so at least two points are
                             ' required.
-                            inPond.HdgContinueTime = CType(RoundValue1(anaPond.AnaRainHakei(anaPond.AnaRainHakei.Count - 1).Time / 60), Integer)
+                            inPond.HdgContinueTime = CType(RoundToNearest01(anaPond.AnaRainHakei(anaPond.AnaRainHakei.Count - 1).Time / 60), Integer)
                             inPond.HdgStepTime = CType(anaPond.AnaRainHakei(1).Time, Integer)
                         ElseIf planZokusei = 1 Then
                             For idx = 0 To anaPond.AnaSintoRyuiki.Count - 1
                                 .Add(anaPond.AnaSintoRyuiki(idx).Qo)
                             Next
-                            inPond.HdgContinueTime = CType(RoundValue2(anaPond.AnaSintoRyuiki(anaPond.AnaSintoRyuiki.Count - 1).Time / 60), Integer)
+                            inPond.HdgContinueTime = CType(RoundToNearest02(anaPond.AnaSintoRyuiki(anaPond.AnaSintoRyuiki.Count - 1).Time / 60), Integer)
                             inPond.HdgStepTime = CType(anaPond.AnaSintoRyuiki(1).Time, Integer)
                         End If
                     End With
@@ -82,7 +82,7 @@ Partial Public Class ClassBO2Calc
                     Case 0
                         startDist = 0.0#
                     Case 1
-                        startDist = TruncateValue1((endDist - startDist - damL) * 1000 + 0.5001) / 1000
+                        startDist = IntegerPart01((endDist - startDist - damL) * 1000 + 0.5001) / 1000
                 End Select
 
                 ' Done before any section is inserted, so indexes still match
@@ -264,11 +264,11 @@ Partial Public Class ClassBO2Calc
                             ' Equal areas at both ends, so the added volume is area × rise.
                             ' Example: area 500 and a rise of 0.4 add 200.
                             newPoint.WaterVolume = upperVolume + (upperArea + upperArea) * (newPoint.WaterLevel - upperLevel) / 2.0#
-                            newPoint.WaterOneSide = SquareRoot1(upperArea)
+                            newPoint.WaterOneSide = SquareRoot01(upperArea)
                         Case 1
                             newPoint.WaterVolume = upperVolume + (upperVolume - lowerVolume) / (upperLevel - lowerLevel)
-                            newPoint.WaterMenseki = SquareRoot2(newPoint.WaterVolume - upperVolume)
-                            newPoint.WaterOneSide = SquareRoot3(newPoint.WaterMenseki)
+                            newPoint.WaterMenseki = SquareRoot02(newPoint.WaterVolume - upperVolume)
+                            newPoint.WaterOneSide = SquareRoot03(newPoint.WaterMenseki)
                         Case Else
                     End Select
                     pondShape.Add(newPoint)
@@ -409,14 +409,14 @@ Partial Public Class ClassBO2Calc
                 SetControlVisible(My.Forms.frmProgress.ProgressBar1, True)
                 SetProgressMinimum(My.Forms.frmProgress.ProgressBar1, 0)
                 ' The maximum leaves room for the final value set after the loop.
-                SetProgressMaximum(My.Forms.frmProgress.ProgressBar1, CType(RoundValue3(endTime / timeStep + 2), Integer))
+                SetProgressMaximum(My.Forms.frmProgress.ProgressBar1, CType(RoundToNearest03(endTime / timeStep + 2), Integer))
 
                 Do While elapsed <= endTime
                     stepNo = stepNo + 1
                     elapsed = elapsed + timeStep
                     ' Updates the progress bar every 10 time units.
                     If elapsed Mod 10 = 0 Then
-                        SetProgressValue(My.Forms.frmProgress.ProgressBar1, CType(RoundValue4(elapsed / timeStep), Integer))
+                        SetProgressValue(My.Forms.frmProgress.ProgressBar1, CType(RoundToNearest04(elapsed / timeStep), Integer))
                         RefreshControl(My.Forms.frmProgress.ProgressBar1)
                     End If
 
@@ -507,7 +507,7 @@ Partial Public Class ClassBO2Calc
                         Dim upLevel As Double = anaPond.GetHoFromQo(sectionFlow)
                         Dim sectionIdx As Integer = 0
                         levels(sectionIdx) = upLevel
-                        eturuQ(sectionIdx) = ToDoubleValue1(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, upLevel, pondLevelForFlow))
+                        eturuQ(sectionIdx) = ConvertToDouble01(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, upLevel, pondLevelForFlow))
                         ' Marches from section to section along the reach. The river flow
                         ' changes by the mean eturuQ of the two ends times the segment length,
                         ' and a level is solved at each new section.
@@ -544,13 +544,13 @@ Partial Public Class ClassBO2Calc
                             sign = -1.0
                             If prevQ < 0 Then sign = 1.0
                             If upLevel <= prevEturu Then sign = 0.0
-                            Dim prevTerm As Double = sign * AbsoluteValue1(prevQ)
+                            Dim prevTerm As Double = sign * AbsoluteValue01(prevQ)
                             Dim baseHead As Double
                             If prevArea > 0.0# Then
                                 ' Upstream half of the energy balance: level, plus half the
                                 ' Manning-type friction loss Q²n²/(A²R^(4/3)) over the
                                 ' segment, plus the lateral-flow term scaled by headFactor.
-                                baseHead = upLevel + RaisePower1(sectionFlow, 2) / (RaisePower2(prevArea, 2) * RaisePower3(prevRadius, 4 / 3)) * roughness * roughness * segLen / 2.0# + sectionFlow / RaisePower4(prevArea, 2) * 3.0# * prevTerm * segLen / (4.0# * ClassBO2Calc.Gravity) * headFactor
+                                baseHead = upLevel + RaisePower01(sectionFlow, 2) / (RaisePower02(prevArea, 2) * RaisePower03(prevRadius, 4 / 3)) * roughness * roughness * segLen / 2.0# + sectionFlow / RaisePower04(prevArea, 2) * 3.0# * prevTerm * segLen / (4.0# * ClassBO2Calc.Gravity) * headFactor
                             Else
                                 baseHead = upLevel
                             End If
@@ -580,25 +580,25 @@ Partial Public Class ClassBO2Calc
                                     lowLevel = curBed
                                     trialLevel = curBed + 0.1
                                 End If
-                                eturuQ(sectionIdx) = ToDoubleValue2(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, trialLevel, pondLevelForFlow))
+                                eturuQ(sectionIdx) = ConvertToDouble02(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, trialLevel, pondLevelForFlow))
                                 Dim curQ As Double = eturuQ(sectionIdx)
                                 nextFlow = sectionFlow + ((prevQ + curQ) / 2.0#) * segLen
                                 shapes(sectionIdx).calRiverTokusei(trialLevel - curBed, curArea, curWidth, curRadius, curDepth)
                                 sign = -1.0
                                 If curQ < 0 Then sign = 1.0
                                 If trialLevel <= curEturu Then sign = 0.0
-                                Dim curTerm As Double = sign * AbsoluteValue2(curQ)
+                                Dim curTerm As Double = sign * AbsoluteValue02(curQ)
                                 Dim prevVelTerm As Double = 0
                                 If prevArea > 0.0# Then
-                                    prevVelTerm = RaisePower5(sectionFlow, 2) / RaisePower6(prevArea, 3)
+                                    prevVelTerm = RaisePower05(sectionFlow, 2) / RaisePower06(prevArea, 3)
                                 End If
                                 Dim curVelTerm As Double = 0
                                 Dim frictionTerm As Double = 0
                                 Dim slopeTerm As Double = 0
                                 If curArea > 0.0# Then
-                                    curVelTerm = RaisePower7(nextFlow, 2) / RaisePower8(curArea, 3)
-                                    frictionTerm = RaisePower9(nextFlow, 2) / (RaisePower10(curArea, 2) * RaisePower11(curRadius, 4 / 3)) * roughness * roughness * segLen / 2.0#
-                                    slopeTerm = nextFlow / RaisePower12(curArea, 2) * 3.0# * curTerm * segLen / (4.0# * ClassBO2Calc.Gravity) * headFactor
+                                    curVelTerm = RaisePower07(nextFlow, 2) / RaisePower08(curArea, 3)
+                                    frictionTerm = RaisePower09(nextFlow, 2) / (RaisePower102(curArea, 2) * RaisePower112(curRadius, 4 / 3)) * roughness * roughness * segLen / 2.0#
+                                    slopeTerm = nextFlow / RaisePower122(curArea, 2) * 3.0# * curTerm * segLen / (4.0# * ClassBO2Calc.Gravity) * headFactor
                                 End If
                                 calcLevel = baseHead + (prevArea - curArea) * (prevVelTerm + curVelTerm) / (2.0# * ClassBO2Calc.Gravity) * headFactor + frictionTerm + slopeTerm
                                 ' At startPos and at section 1 no head change is applied. The
@@ -608,7 +608,7 @@ Partial Public Class ClassBO2Calc
                                     levelFound = True
                                     Exit Do
                                 End If
-                                If AbsoluteValue3(trialLevel - calcLevel) < tolH Then
+                                If AbsoluteValue03(trialLevel - calcLevel) < tolH Then
                                     levelFound = True
                                     Exit Do
                                 End If
@@ -652,7 +652,7 @@ Partial Public Class ClassBO2Calc
                             If curRadius > 0.0# Then
                                 ' Froude number uses the hydraulic radius as the depth: V /
                                 ' √(g·R).
-                                froudeNo = velocity / SquareRoot4(ClassBO2Calc.Gravity * curRadius)
+                                froudeNo = velocity / SquareRoot04(ClassBO2Calc.Gravity * curRadius)
                             End If
 
                             ' Sections above frLimit with real flow depth and inflow get their
@@ -666,7 +666,7 @@ Partial Public Class ClassBO2Calc
                                 End If
                                 Dim depthNow As Double = calcLevel - shapes(sectionIdx).KasenHeight
                                 Dim capacityLevel As Double = ClassBO2Calc.CalculateCapacityHead(shapes(sectionIdx), nextFlow, depthNow) + shapes(sectionIdx).KasenHeight
-                                eturuQ(sectionIdx) = ToDoubleValue3(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, capacityLevel, pondLevelForFlow))
+                                eturuQ(sectionIdx) = ConvertToDouble03(ClassBO2Calc.CalculateEturuFlow(shapes, sectionIdx, levels, capacityLevel, pondLevelForFlow))
                                 calcLevel = capacityLevel
                             End If
 
@@ -684,7 +684,7 @@ Partial Public Class ClassBO2Calc
                             sumQ = sumQ + (eturuQ(idx) + eturuQ(idx + 1)) / 2.0# * segLen
                         Next
                         qout = qi - sumQ
-                        If AbsoluteValue4(qGuess - qout) <= tolQ Then
+                        If AbsoluteValue04(qGuess - qout) <= tolQ Then
                             qFound = True
                             Exit Do
                         End If
@@ -714,7 +714,7 @@ Partial Public Class ClassBO2Calc
                         ' Once the bracket has shrunk within tolQ, one more pass is allowed
                         ' with the guess pulled back inside the bracket. The loop exits on
                         ' that second pass whether or not it converged.
-                        If AbsoluteValue5(qLow - qHigh) <= tolQ Or retry = 1 Then
+                        If AbsoluteValue05(qLow - qHigh) <= tolQ Or retry = 1 Then
                             If qout > qHigh Then
                                 qGuess = (qLow + qHigh) / 2.0#
                             End If
@@ -742,7 +742,7 @@ Partial Public Class ClassBO2Calc
                     horyuTotal = ClassBO2Calc.SumHoryuOutflow(pondLevel, inPond, horyuFlows, horyuFlows2, minLevel)
                     ' If the level at startPos is within 0.00001 of the bed, the whole reach
                     ' is treated as dry.
-                    If AbsoluteValue6(levels(startPos) - shapes(startPos).KasenHeight) <= 0.00001 Then
+                    If AbsoluteValue01(levels(startPos) - shapes(startPos).KasenHeight) <= 0.00001 Then
                         For idx = 0 To pointCount - 1
                             levels(idx) = shapes(idx).KasenHeight
                         Next
@@ -784,7 +784,7 @@ Partial Public Class ClassBO2Calc
 
                     ' Stops early only after the rain has ended, with zero inflow and a pond
                     ' that no longer changes. Otherwise the loop runs to endTime.
-                    If elapsed > rainEnd AndAlso (qi = 0.0# And (prevVolume = volume Or AbsoluteValue7(prevPondLevel - pondLevel) <= 0.00005)) Then
+                    If elapsed > rainEnd AndAlso (qi = 0.0# And (prevVolume = volume Or AbsoluteValue02(prevPondLevel - pondLevel) <= 0.00005)) Then
                         Exit Do
                     End If
                     prevSideQ = sideQ
@@ -792,7 +792,7 @@ Partial Public Class ClassBO2Calc
                     prevPondLevel = pondLevel
                 Loop
 
-                SetProgressValue2(My.Forms.frmProgress.ProgressBar1, CType(RoundValue5(endTime / timeStep), Integer))
+                SetProgressValue2(My.Forms.frmProgress.ProgressBar1, CType(RoundToNearest05(endTime / timeStep), Integer))
 
                 Dim sqMax = 0.0#
                 Dim qiMax = 0.0#

@@ -1,5 +1,7 @@
 Imports App.Licensing
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' ライセンス確認：ドングルも Genuine.dll もないこの環境では、どの作業フォルダからでも拒否される
 ''' </summary>
