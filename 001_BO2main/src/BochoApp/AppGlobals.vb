@@ -244,7 +244,7 @@ Module AppGlobals
         Dim i As Integer
         Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("JalveVan\SuperBOCHO2\HistoryPathName")
         i = 0
-        HistoryPathName(0) = CStr(regkey.GetValue("HistoryPathName_" & Format(i, "")))
+        HistoryPathName(0) = CStr(regkey.GetValue("HistoryPathName_" & Format(i, ""), "0"))
         For i = 1 To CInt(HistoryPathName(0))
             HistoryPathName(i) = CStr(regkey.GetValue("HistoryPathName_" & Format(i, "")))
         Next
@@ -255,7 +255,7 @@ Module AppGlobals
         Dim i As Integer
         Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("JalveVan\SuperBOCHO2\HistoryPathName")
         i = 0
-        HistoryPathName(0) = CStr(regkey.GetValue("HistoryPathName_" & Format(i, "")))
+        HistoryPathName(0) = CStr(regkey.GetValue("HistoryPathName_" & Format(i, ""), "0"))
         ' Deletes values 0 to count. Passing False means a missing value does not throw. The
         ' in-memory list is left as it is.
         For i = 0 To CInt(HistoryPathName(0))
