@@ -34,6 +34,7 @@ Partial Class BO2menu
         Me.終了ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.計算ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.横越流式計算ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.簡便計算ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.洪水吐計算ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.初期設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -107,7 +108,7 @@ Partial Class BO2menu
         '
         '計算ToolStripMenuItem
         '
-        Me.計算ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.横越流式計算ToolStripMenuItem, Me.洪水吐計算ToolStripMenuItem})
+        Me.計算ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.横越流式計算ToolStripMenuItem, Me.簡便計算ToolStripMenuItem, Me.洪水吐計算ToolStripMenuItem})
         Me.計算ToolStripMenuItem.Name = "計算ToolStripMenuItem"
         Me.計算ToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.計算ToolStripMenuItem.Text = "計算(&C)"
@@ -117,6 +118,12 @@ Partial Class BO2menu
         Me.横越流式計算ToolStripMenuItem.Name = "横越流式計算ToolStripMenuItem"
         Me.横越流式計算ToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
         Me.横越流式計算ToolStripMenuItem.Text = "横越流式計算(厳密解法)"
+        '
+        '簡便計算ToolStripMenuItem
+        '
+        Me.簡便計算ToolStripMenuItem.Name = "簡便計算ToolStripMenuItem"
+        Me.簡便計算ToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
+        Me.簡便計算ToolStripMenuItem.Text = "簡便法による貯留池の容量計算"
         '
         '洪水吐計算ToolStripMenuItem
         '
@@ -168,6 +175,7 @@ Partial Class BO2menu
     Friend WithEvents 終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 計算ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 横越流式計算ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 簡便計算ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 洪水吐計算ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 初期設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -132,6 +132,22 @@ Public Class BO2menu
         Return Not 厳密解法FrmFlag
     End Function
 
+    Private Sub OnSimpleCalcClick(sender As Object, e As EventArgs) Handles 簡便計算ToolStripMenuItem.Click
+        Dim frm As New frmその他_簡便計算
+
+        FormPosX += 30
+        FormPosY += 30
+        frm.StartPosition = FormStartPosition.Manual
+        frm.FormBorderStyle = FormBorderStyle.FixedDialog
+
+        PrnCalculationKanbenFlag = True
+        frm.ShowDialog(Me)
+        frm.Dispose()
+        PrnCalculationKanbenFlag = False
+        FormPosX -= 30
+        FormPosY -= 30
+    End Sub
+
     Private Sub OnKozuiBakiCalcClick(sender As Object, e As EventArgs) Handles 洪水吐計算ToolStripMenuItem.Click
         Dim frm As New frmその他_洪水吐計算
 

@@ -16,10 +16,5 @@ Partial Public Class frmその他_簡便計算
         InitializeComponent()
     End Sub
 
-    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        DisposeFormResources(Me, disposing)
-    End Sub
 
 End Class
