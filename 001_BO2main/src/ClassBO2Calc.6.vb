@@ -1084,9 +1084,9 @@ Partial Public Class ClassBO2Calc
     End Sub
 
     ''' <summary>
-    ''' Only QoutMax and QoutOfTime are written, and every other field keeps what the caller set.
-    ''' Here QoutOfTime receives the Time of the peak QoutDw, not a flow. Records are sampled by the
-    ''' same Time mod 10 rule as the pond summaries.
+    ''' Only QoutMax and TimeOfQoutMax are written, and every other field keeps what the caller set.
+    ''' The Time of the peak QoutDw goes to TimeOfQoutMax (it was stored in the flow field
+    ''' QoutOfTime). Records are sampled by the same Time mod 10 rule as the pond summaries.
     ''' </summary>
     Private Shared Sub SummarizeDwOutflow(ByRef anaPond As ClsAnaPondOne, ByRef evaluation As ClsOutflowControlEvaluation)
         Dim dwdMax As Double = 0.0#
@@ -1106,7 +1106,7 @@ Partial Public Class ClassBO2Calc
             End If
         Next
         evaluation.QoutMax = dwdMax
-        evaluation.QoutOfTime = timeQ
+        evaluation.TimeOfQoutMax = CLng(timeQ)
 
     End Sub
 

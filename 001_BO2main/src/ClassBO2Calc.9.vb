@@ -357,11 +357,12 @@ Partial Public Class ClassBO2Calc
                     Dim zero As Double = 0.0#
                     firstRecord.QoutSintou.Add(zero)
                 Next
-                For idx = 0 To ClassBO2Calc.OrificeCount
+                ' One zero per outlet, as in the later records (it added OrificeCount + 1).
+                For idx = 0 To ClassBO2Calc.OrificeCount - 1
                     Dim zero As Double = 0.0#
                     firstRecord.QoutOrifice.Add(zero)
                 Next
-                For idx = 0 To ClassBO2Calc.OrificeCount
+                For idx = 0 To ClassBO2Calc.OrificeCount - 1
                     Dim zero As Double = 0.0#
                     firstRecord.QoutOrificeC1.Add(zero)
                 Next
@@ -844,7 +845,9 @@ Partial Public Class ClassBO2Calc
                 anaPond.FrNum = frCount
 
                 ' For each section from startPos on, stores the highest level and the first
-                ' time it occurred. No counts from 1.
+                ' time it occurred. No counts from 1. Cleared first, like AnaYokoBosaiCyosetu (a
+                ' second run on the same anaPond appended a second set).
+                anaPond.AnaYokoBosaiHmax.Clear()
                 For idx = startPos To pointCount - 1
                     Dim danmen As New ClsBo2AnaData.ClsAnaYokoBosaiCyosetuDanmenSuii
                     danmen.No = idx - startPos + 1

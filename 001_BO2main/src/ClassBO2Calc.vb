@@ -237,9 +237,9 @@ Partial Public Class ClassBO2Calc
             Dim QoSin As Double = Qo_sin(ii)
             OrificeInOutCyosetu.QoutSintou.Add(QoSin)
         Next ii
-        ' This loop is inclusive of OrificeCount, so Qo_orifice must hold OrificeCount + 1 values,
-        ' one more than QoCOrifice.
-        For jj = 0 To OrificeCount
+        ' One value per outlet, like QoCOrifice (the loop ran to OrificeCount, adding an extra zero
+        ' and reading past the six-entry arrays for a pond with six outlets).
+        For jj = 0 To OrificeCount - 1
             Dim QoOrifice As Double = Qo_orifice(jj)
             OrificeInOutCyosetu.QoutOrifice.Add(QoOrifice)
         Next jj
@@ -386,9 +386,9 @@ Partial Public Class ClassBO2Calc
                 SinS = inpPond.ShoriKuiki_AllMenseki
                 KaSokudo = inpPond.ShoriKuiki_AllExtKeisu
 
-                ' Models 0 and 1 step by t2ts × 10 time units, and model 2 by 1. Each model first
-                ' writes a zero record at time 0. The loop ends when the rain hydrograph no longer
-                ' covers the time.
+                ' Qskk is in 0.1-minute units: models 0 and 1 step by t2ts × 10, and model 2 by 10
+                ' (one minute). Each model first writes a zero record at time 0. The loop ends when
+                ' the rain hydrograph no longer covers the time.
                 tsk = t2ts * 10
                 ik = 1
                 Do While True
@@ -409,7 +409,10 @@ Partial Public Class ClassBO2Calc
                     Else
                         ' iRain is ByRef and left at the last matched segment, so the search
                         ' resumes there. AnaRainHakei must be in ascending time order.
-                        FindRainHakeiSegment(iRain, Qskk, AnaPond, Qirk)
+                        ' Qskk is in 0.1-minute units and AnaRainHakei.Time in minutes, so the
+                        ' lookup takes Qskk \ 10 (it was given Qskk and missed the segment
+                        ' InterpolateRainUryo needs, leaving only the time-0 record).
+                        FindRainHakeiSegment(iRain, Qskk \ 10, AnaPond, Qirk)
                         If Not InterpolateRainUryo(iRain, Qskk, AnaPond, RuSurface) Then Exit Do
 
                         Qisk_Up = 0.0
@@ -438,7 +441,9 @@ Partial Public Class ClassBO2Calc
                         qoutStrage = 0.002777777777777778 * Qikirano * SinS
 
                         pSintol.No = ik
-                        pSintol.Time = Qskk
+                        ' Stored in minutes, as RunPondAnalysis reads it for HdgStepTime and
+                        ' HdgContinueTime (it was stored in 0.1-minute units).
+                        pSintol.Time = Qskk \ 10
                         pSintol.QiIn = Qirk
                         pSintol.QiUp = Qisk_Up
                         pSintol.Qi = Qisk
@@ -470,7 +475,9 @@ Partial Public Class ClassBO2Calc
                         AnaPond.AnaSintoRyuiki.Add(pSintol)
                         Qskk = Qskk + tsk
                     Else
-                        If Not FindRainHakeiSegment(iRain, Qskk, AnaPond, Qirk) Then Exit Do
+                        ' Looked up and stored in minutes, as in model 0 (it used Qskk, 10 times the
+                        ' time, and kept only the record at time 0 and one at 10 × t2ts).
+                        If Not FindRainHakeiSegment(iRain, Qskk \ 10, AnaPond, Qirk) Then Exit Do
                         Qisk_Up = 0.0
                         Qisk = Qirk + Qisk_Up
                         HsintoFull = inpPond.ShoriKuiki_AllSinto
@@ -483,7 +490,7 @@ Partial Public Class ClassBO2Calc
                             HsintoFull = Qisk
                         End If
                         pSintol.No = ik
-                        pSintol.Time = Qskk
+                        pSintol.Time = Qskk \ 10
                         pSintol.QiIn = Qirk
                         pSintol.QiUp = Qisk_Up
                         pSintol.Qi = Qisk
@@ -505,7 +512,9 @@ Partial Public Class ClassBO2Calc
                 KugekiLong = inpPond.ShoriKuiki_AllSuitou
                 KekiAllLong = KugekiSinto / KugekiLong
                 Dim SintoHeight As Double = inpPond.ShoriKuiki_AllSinto / 3600 / KugekiLong
-                tsk = 1
+                ' One minute, as the rain lookup and RunPondAnalysis read the times (it was 1, so
+                ' each minute of rain was stored and drained as 6 seconds).
+                tsk = 10
                 ik = 1
                 Do While True
                     Dim pSintol As New ClsAnaSintoRyuiki
@@ -515,11 +524,11 @@ Partial Public Class ClassBO2Calc
                         AnaPond.AnaSintoRyuiki.Add(pSintol)
                         Qskk = Qskk + tsk
                     Else
-                        If Not FindRainHakeiSegment(iRain, Qskk, AnaPond, Qirk) Then Exit Do
+                        If Not FindRainHakeiSegment(iRain, Qskk \ 10, AnaPond, Qirk) Then Exit Do
                         Qisk_Up = 0.0
                         Qisk = Qirk + Qisk_Up
                         ' Stored volume Qakumen carries over between steps. One step holds (tsk /
-                        ' 10) × 60 = 6 times the flow.
+                        ' 10) × 60 = 60 times the flow.
                         QinVolume = Qisk * (tsk / 10) * 60 + Qakumen
                         HBunpai = QinVolume / KekiAllLong
                         ' Infiltration rises with the stored depth but is capped at HsintoAll.
@@ -537,14 +546,14 @@ Partial Public Class ClassBO2Calc
                         If Qakumen < 0 Then Qakumen = 0
                         HBunpai = Qakumen / KekiAllLong
                         pSintol.No = ik
-                        pSintol.Time = Qskk
+                        pSintol.Time = Qskk \ 10
                         pSintol.QiIn = Qirk
                         pSintol.QiUp = Qisk_Up
                         pSintol.Qi = Qisk
                         pSintol.Qs = HsintoFull
                         pSintol.Vo = Qakumen
                         pSintol.H = HBunpai
-                        ' Outflow is turned back into a rate with the same factor of 6.
+                        ' Outflow is turned back into a rate with the same factor of 60.
                         pSintol.Qo = qoutStrage / (tsk / 10 * 60)
                         AnaPond.AnaSintoRyuiki.Add(pSintol)
                         Qskk = Qskk + tsk
