@@ -821,4 +821,18 @@ Partial Public Class ClassBO2Calc
         End If
     End Function
 
+    ''' <summary>
+    ''' 呑口断面の計算：オリフィス公式 Q = C・A・√(2gH) から必要断面積 A と、それを与える正方形の１辺・円の直径を求め、
+    ''' 放流管（管径 HoryuD、0 なら円の直径）が同じ水深 H で流せる流量 C・(πD²/4)・√(2gH) を求める
+    ''' </summary>
+    Public Shared Sub CalOrificeDanmen(ByVal inp As ClsBo2Data.ClsOrificeDanmenData)
+        With inp
+            .Ori_A = .Q / (.C * Sqrt(2 * Gravity * .H))
+            .Ori_B = Sqrt(.Ori_A)
+            .Ori_D = Sqrt(.Ori_A / PI) * 2
+            Dim D As Double = If(.HoryuD > 0, .HoryuD, .Ori_D)
+            .HoryuQ = .C * (PI * D ^ 2 / 4) * Sqrt(2 * Gravity * .H)
+        End With
+    End Sub
+
 End Class

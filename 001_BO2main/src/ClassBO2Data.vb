@@ -507,6 +507,14 @@ Namespace ClassBO2Data
         '呑口断面
         <Serializable()> Public Class ClsOrificeDanmenData
             Public EffectiveData As Boolean
+            Public Q As Double           '許容放流量 (m3/s)
+            Public H As Double           '設計水深 (m)
+            Public C As Double = 0.6     '流量係数
+            Public Ori_A As Double       '呑口の必要断面積 (m2)
+            Public Ori_B As Double       '正方形の場合の１辺 (m)
+            Public Ori_D As Double       '円形の場合の直径 (m)
+            Public HoryuD As Double      '放流管の管径 (m)
+            Public HoryuQ As Double      '放流管の流下能力 (m3/s)
         End Class
 
         '計算条件
