@@ -835,4 +835,29 @@ Partial Public Class ClassBO2Calc
         End With
     End Sub
 
+    ''' <summary>
+    ''' 洪水到達時間：T = 流入時間 t1 + 流下時間 t2（分）。区間ごとの流下時間は t = L / V（秒）。
+    ''' 流速 V は入力値（Kukan）か、マニング式 V = 1/n・R^(2/3)・I^(1/2)（ManningKukan）。自然河道区間（KravenKukan）は
+    ''' 勾配 I = H / L からクラーヘン式の W（I ≧ 1/100：W1、1/100 > I ≧ 1/200：W2、I < 1/200：W3）。
+    ''' t2 は RyusokuMode で選んだ区間（0:Kukan 1:ManningKukan）と、KravenFlag のとき自然河道区間の和。
+    ''' </summary>
+    Public Shared Sub CalKozuiTotatu(ByVal inp As ClsBo2Data.ClsKozuiTotatuData)
+        With inp
+            For Each k As ClsBo2Data.ClsKozuiTotatuData.ClsKukan In .ManningKukan
+                k.V = 1 / k.n * k.R ^ (2 / 3) * Sqrt(k.I)
+            Next
+            For Each k As ClsBo2Data.ClsKozuiTotatuData.ClsKukan In .KravenKukan
+                k.I = k.H / k.L
+                k.V = If(k.I >= 1 / 100, .KravenW1, If(k.I >= 1 / 200, .KravenW2, .KravenW3))
+            Next
+            For Each k As ClsBo2Data.ClsKozuiTotatuData.ClsKukan In .Kukan.Concat(.ManningKukan).Concat(.KravenKukan)
+                k.T = k.L / k.V
+            Next
+            Dim t2 As Double = If(.RyusokuMode = 1, .ManningKukan, .Kukan).Sum(Function(k) k.T)
+            If .KravenFlag Then t2 += .KravenKukan.Sum(Function(k) k.T)
+            .RyukaTime = t2 / 60
+            .TotatuTime = .InflowTime + .RyukaTime
+        End With
+    End Sub
+
 End Class

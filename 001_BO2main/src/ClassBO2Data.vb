@@ -442,6 +442,7 @@ Namespace ClassBO2Data
             Public SintoShoriKuiki_AllMenseki As Double
             Public SintoShoriKuiki_AllExtKeisu As Double
             Public SintoShoriKuiki As New List(Of ClsSintoShoriKuiki)
+            Public ShoriKuiki As New List(Of ClsShoriKuiki)   '直接流出域の区域（画面の表の行）
             Public Sizuoka_HoryuKanKento As Integer
             Public Sizuoka_KeizokuTime As Double
             Public ri1 As Double
@@ -459,8 +460,16 @@ Namespace ClassBO2Data
             Public Sizuoka_Kobai As Double
         End Class
 
+        '簡便計算の区域（名称、面積 ha、流出係数）
+        <Serializable()> Public Class ClsShoriKuiki
+            Public KuikiName As String = ""
+            Public Menseki As Double
+            Public Keisu As Double
+        End Class
+
         '簡便計算の浸透処理区域
         <Serializable()> Public Class ClsSintoShoriKuiki
+            Inherits ClsShoriKuiki
             Public TrenchSinto As Double
             Public TrenchKibo As Double
             Public TrenchSintoVol As Double
@@ -490,6 +499,7 @@ Namespace ClassBO2Data
             Public Qbai As Double
             Public KouuKyodoCal As Double
             Public KouuKyodoInp As Double
+            Public a1 As Double, b1 As Double, n1 As Double, m1 As Double   '降雨強度式の係数
             Public HiryuRyoC As Double
             Public HiryuRyoA As Double
             Public FlowCoefficientC0 As Double
@@ -502,6 +512,31 @@ Namespace ClassBO2Data
         '洪水到達時間
         <Serializable()> Public Class ClsKozuiTotatuData
             Public EffectiveData As Boolean
+            Public Title As String = ""          '流域名
+            Public PointName As String = ""      '地点名
+            Public InflowTime As Double = 10     '流入時間 t1（分）
+            Public RyusokuMode As Integer        '流下区間の流速 0:入力する 1:マニング式で計算する
+            Public KravenFlag As Boolean         '自然河道区間（クラーヘン式）を加える
+            Public KravenW1 As Double = 3.5      'クラーヘン式の流速 W（m/s） I ≧ 1/100
+            Public KravenW2 As Double = 3.0      '1/100 > I ≧ 1/200
+            Public KravenW3 As Double = 2.1      'I < 1/200
+            Public Kukan As New List(Of ClsKukan)         '流下区間（流速入力）
+            Public ManningKukan As New List(Of ClsKukan)  '流下区間（マニング式）
+            Public KravenKukan As New List(Of ClsKukan)   '自然河道区間（クラーヘン式）
+            Public RyukaTime As Double           '流下時間 t2（分）
+            Public TotatuTime As Double          '洪水到達時間 T = t1 + t2（分）
+
+            '区間
+            <Serializable()> Public Class ClsKukan
+                Public Name As String = ""       '区間名
+                Public L As Double               '延長（m）
+                Public V As Double               '流速（m/s）
+                Public n As Double               '粗度係数
+                Public I As Double               '勾配
+                Public R As Double               '径深（m）
+                Public H As Double               '高低差（m）
+                Public T As Double               '流下時間（秒）
+            End Class
         End Class
 
         '呑口断面
@@ -569,9 +604,33 @@ Namespace ClassBO2Data
                 Next
             Next
             '印刷の設定
+            BochoApp.AppGlobals.OutputPageNo = CInt(Val(key.GetValue("OutputPageNo", "1")))
             BochoApp.AppGlobals.OutputA4TateOnly = CInt(Val(key.GetValue("OutputA4TateOnly", "0")))
             BochoApp.AppGlobals.OutputMaxTime = CInt(Val(key.GetValue("OutputMaxTime", "0")))
             BochoApp.AppGlobals.OutputNoDate = CInt(Val(key.GetValue("OutputNoDate", "0")))
+            key.Close()
+        End Sub
+
+        '初期設定をレジストリへ書込む（GetIniDataFromReg と同じ値の名前。OutputPageNo は ________.vb が読む）
+        Public Sub SetIniDataToReg(ByVal keisu() As ClsBo2Data.ClsEturyuSekiParam, ByVal kasenKeisanFlag As Integer, ByVal circleFlag As Integer)
+            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(IniSetteiKey)
+            Dim 書く = Sub(name As String, value As Object) key.SetValue(name, Convert.ToString(value, Globalization.CultureInfo.InvariantCulture))
+            書く("HoseiI", _HoseiI)
+            書く("HoseiDeg", _HoseiDeg)
+            書く("HoseiAlf", _HoseiAlf)
+            書く("kasenHoryuMiekenFlag", _kasenHoryuMiekenFlag)
+            書く("kasenHoryuKeisanFlag", kasenKeisanFlag)
+            書く("circleOrificeFlag", circleFlag)
+            For no As Integer = 1 To 5
+                For Each f As Reflection.FieldInfo In GetType(ClsBo2Data.ClsEturyuSekiParam).GetFields()
+                    If f.Name <> "No" Then 書く("EturyuKeisu" & no & "_" & f.Name, f.GetValue(keisu(no)))
+                Next
+            Next
+            '印刷の設定
+            書く("OutputA4TateOnly", BochoApp.AppGlobals.OutputA4TateOnly)
+            書く("OutputMaxTime", BochoApp.AppGlobals.OutputMaxTime)
+            書く("OutputNoDate", BochoApp.AppGlobals.OutputNoDate)
+            書く("OutputPageNo", BochoApp.AppGlobals.OutputPageNo)
             key.Close()
         End Sub
 
@@ -621,5 +680,8 @@ Namespace ClassBO2Data
     ''' ハイドログラフ（.HDG ファイル）
     ''' </summary>
     Public Class ClsHdgData
+        Public StepTime As Integer       '時間間隔（分）
+        Public ContinueTime As Integer   '継続時間（時間）
+        Public HdgData As New List(Of Double)   '流入量（m3/s）：0, StepTime, 2*StepTime … 分の値
     End Class
 End Namespace

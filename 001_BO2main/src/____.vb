@@ -151,7 +151,7 @@ Partial Public Class frm横越流式
 
             ' For example, pond 3 is named "Pond_3".
             _pondBoxes(kPond).Name = "Pond_" & Format(kPond)
-            _nameLabels(kPond).Name = "sNam_" & Format(kPond)
+            _nameLabels(kPond).Name = "sName_" & Format(kPond)
             iPond = iPond + 1
 
             ポンド左コード = ポンド左コード + _pondHeight

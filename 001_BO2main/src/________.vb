@@ -46,6 +46,28 @@ Partial Public Class frmその他_簡便計算
         Loop
     End Sub
 
+    '次の区切り（タブ・改行）までの文字列を返す。rest は区切りの後ろ、delimiter は vbTab か vbCrLf（最後の文字列では ""）
+    Private Function GetNextToken(ByRef rest As String, ByRef delimiter As String) As String
+        Dim pos As Integer = rest.IndexOfAny(New Char() {ControlChars.Tab, ControlChars.Cr, ControlChars.Lf})
+        Dim token As String
+        If pos < 0 Then
+            token = rest
+            rest = ""
+            delimiter = ""
+            Return token
+        End If
+        token = rest.Substring(0, pos)
+        If rest(pos) = ControlChars.Tab Then
+            delimiter = vbTab
+            rest = rest.Substring(pos + 1)
+        Else
+            ' CR LF、LF、CR のどれも行の区切り
+            delimiter = vbCrLf
+            rest = rest.Substring(If(String.CompareOrdinal(rest, pos, vbCrLf, 0, 2) = 0, pos + 2, pos + 1))
+        End If
+        Return token
+    End Function
+
     '出力ページ番号をレジストリから読込む
     Private Sub LoadOutputPageSetting()
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("JalveVan\SuperBOCHO2\IniSettei")

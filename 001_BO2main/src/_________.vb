@@ -516,10 +516,53 @@ Partial Public Class frm横越流式_結果印刷
                 ' Components are disposed only when disposing is True; on a False call just
                 ' DisposeForm runs. A form that is not frm横越流式_結果印刷 throws InvalidCastException
                 ' here.
-                If disposing AndAlso CType(form, frm横越流式_結果印刷)._components IsNot Nothing Then DisposeObject(CType(form, frm横越流式_結果印刷)._components)
+                If disposing AndAlso CType(form, frm横越流式_結果印刷)._components IsNot Nothing Then frm横越流式_詳細入力.τ.DisposeObject(CType(form, frm横越流式_結果印刷)._components)
             Finally
                 DisposeForm(form, disposing)
             End Try
+        End Sub
+
+        'グラフの色・筆
+        Friend Shared Function SolidBrushBlue03() As System.Drawing.Brush
+            Return New System.Drawing.SolidBrush(GetBlueColor())
+        End Function
+
+        Friend Shared Function SolidBrushGreen03() As System.Drawing.Brush
+            Return System.Drawing.Brushes.Green
+        End Function
+
+        Friend Shared Function SubLabelBrush() As System.Drawing.Brush
+            Return System.Drawing.Brushes.DimGray
+        End Function
+
+        Friend Shared Function VolumeTitleBrush() As System.Drawing.Brush
+            Return New System.Drawing.SolidBrush(GetBlueColor())
+        End Function
+
+        Friend Shared Function AreaTitleBrush() As System.Drawing.Brush
+            Return New System.Drawing.SolidBrush(GetRedColor())
+        End Function
+
+        Friend Shared Function ExtraBrush() As System.Drawing.Brush
+            Return System.Drawing.Brushes.Green
+        End Function
+
+        Friend Shared Function DashLineColor() As System.Drawing.Color
+            Return System.Drawing.Color.Gray
+        End Function
+
+        Friend Shared Sub SetPenDashStyle(ByVal pen As System.Drawing.Pen, ByVal style As System.Drawing.Drawing2D.DashStyle)
+            pen.DashStyle = style
+        End Sub
+
+        '全角・半角の変換
+        Friend Shared Function ConvertStringWidth(ByVal text As String, ByVal conversion As VbStrConv, ByVal localeID As Integer) As String
+            Return StrConv(text, conversion, localeID)
+        End Function
+
+        'フォーム本体の破棄
+        Friend Shared Sub DisposeForm(ByVal form As Object, ByVal disposing As Boolean)
+            CType(form, frm横越流式_結果印刷).BaseDispose(disposing)
         End Sub
 
     End Class

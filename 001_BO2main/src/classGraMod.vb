@@ -500,7 +500,7 @@ Partial Public Class classGraMod
 			' free or deletable is kept.
 			Do
 				Try
-					fileName = BochoApp.AppGlobals.TempFolder & "\MetaTemp$$$" & Format(fileNo, "000") & ".emf"
+					fileName = IO.Path.Combine(BochoApp.AppGlobals.TempFolder, "MetaTemp$$$" & Format(fileNo, "000") & ".emf")
 					If Dir(fileName, FileAttribute.Normal) <> "" Then
 						Kill(fileName)
 					End If
@@ -550,8 +550,9 @@ Partial Public Class classGraMod
 
 			_Bmp = tmpCanvas
             _Meta = tmpMeta
-			' All drawing is recorded into the metafile, not the bitmap.
-			_Graph = Graphics.FromImage(tmpMeta)
+			' All drawing is recorded into the metafile, not the bitmap. Mono's libgdiplus records
+			' an empty metafile, so there the drawing goes to the bitmap, which DisposePicture saves.
+			_Graph = Graphics.FromImage(If(Type.GetType("Mono.Runtime") Is Nothing, CType(tmpMeta, Image), tmpCanvas))
 
 
 		End Sub
@@ -562,8 +563,9 @@ Partial Public Class classGraMod
 			' complete before the file is closed.
 			_Graph.Flush()
 			_Graph.Dispose()
-			_Bmp.Dispose()
 			_Meta.Dispose()
+			If Type.GetType("Mono.Runtime") IsNot Nothing Then _Bmp.Save(BochoApp.AppGlobals.MetaFileName, Imaging.ImageFormat.Png)
+			_Bmp.Dispose()
 
 
 		End Sub

@@ -36,6 +36,11 @@ Partial Public Class frm横越流式
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Disposal is handed entirely to DisposeWithForm. This override adds no steps of its own
         ' and does not touch _components itself.
-        frm横越流式.DisposeHelper.DisposeWithForm(Me, disposing)
+        ο.DisposeWithForm(Me, disposing)
+    End Sub
+
+    '基本クラスの破棄（ο.DisposeForm から呼ばれる）
+    Private Sub BaseDispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
     End Sub
 End Class

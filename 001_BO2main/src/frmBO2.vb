@@ -645,13 +645,18 @@ Partial Public Class frm横越流式
                 ' AndAlso keeps the cast and the field read from running at all on the finalizer
                 ' path.
                 If disposing AndAlso CType(form, frm横越流式)._components IsNot Nothing Then
-                    DisposeObject(CType(form, frm横越流式)._components)
+                    frm横越流式_詳細入力.τ.DisposeObject(CType(form, frm横越流式)._components)
                 End If
             Finally
                 ' This sits in Finally so DisposeForm still runs when the cast or the component
                 ' disposal throws. An exception inside the Try still propagates after this call.
                 DisposeForm(form, disposing)
             End Try
+        End Sub
+
+        'フォーム本体の破棄
+        Friend Shared Sub DisposeForm(ByVal form As Object, ByVal disposing As Boolean)
+            CType(form, frm横越流式).BaseDispose(disposing)
         End Sub
 
     End Class

@@ -205,7 +205,8 @@ Partial Public Class frm横越流式
         With Bo2data
             'マウスポインタの直下にあるThumbNailを取得する
             menu = CType(sender, ContextMenuStrip)
-            _activeControl = menu.SourceControl
+            ' 左クリック（OnPondNameClick）で開いたときは、Mono では SourceControl が空のため、そこで設定した池の名前を使う
+            If menu.SourceControl IsNot Nothing Then _activeControl = menu.SourceControl
 
             str = _activeControl.Name
 
@@ -470,7 +471,7 @@ Partial Public Class frm横越流式
             .ActivePond_I = 1
             .ActivePond_J = intPosition
 
-            Dim frm As New frm横越流式_結果出力
+            Dim frm As New frm横越流式_結果印刷
             FormPosX += 30
             FormPosY += 30
             frm.StartPosition = FormStartPosition.Manual
@@ -550,10 +551,9 @@ Partial Public Class frm横越流式
         frm.StartPosition = FormStartPosition.Manual
         frm.FormBorderStyle = FormBorderStyle.FixedDialog
 
-        PrnCalculationKozuiBakiFlag = False
-
         frm.ShowDialog(Me)
         frm.Dispose()
+        PrnCalculationKozuiBakiFlag = False
         FormPosX -= 30
         FormPosY -= 30
         Return
@@ -611,10 +611,9 @@ Partial Public Class frm横越流式
         frm.StartPosition = FormStartPosition.Manual
         frm.FormBorderStyle = FormBorderStyle.FixedDialog
 
-        PrnCalculationOrificeSizeFlag = False
-
         frm.ShowDialog(Me)
         frm.Dispose()
+        PrnCalculationOrificeSizeFlag = False
         FormPosX -= 30
         FormPosY -= 30
         Return

@@ -87,7 +87,7 @@ Partial Public Class frmその他_簡便計算
         For i = 0 To V.Count - 1
             If V(i).V > V1_MAX Then
                 V1_MAX = V(i).V
-                YMax = i
+                YMax = V(i).Time
             End If
         Next
 
@@ -305,11 +305,11 @@ Partial Public Class frmその他_簡便計算
         For i = 0 To V.Count - 1
             If V(i).V1 > V1_MAX Then
                 V1_MAX = V(i).V1
-                YMax = i
+                YMax = V(i).Time
             End If
             If V(i).V2 > V2_MAX Then
                 V2_MAX = V(i).V2
-                Y2Max = i
+                Y2Max = V(i).Time
             End If
 
         Next
@@ -734,7 +734,7 @@ Partial Public Class frmその他_簡便計算
 
                 Case 8
 
-                    If _kanbenData.RainContinueTime <= 0 Then
+                    If _kanbenData.KozuiArrivalTime <= 0 Then
                         MsgBox("洪水到達時間 Tc が未入力です")
                         TabTag = "TabPage1"
                         ObjName = TextBox3

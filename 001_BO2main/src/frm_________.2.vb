@@ -50,6 +50,12 @@ Partial Public Class frmその他_洪水吐計算
                 BaseDispose(a, b)
             End Try
         End Sub
+        Friend Shared Sub DisposeContainer(ByVal a As System.Object)
+            CType(a, System.ComponentModel.IContainer).Dispose()
+        End Sub
+        Friend Shared Sub BaseDispose(ByVal a As System.Object, ByVal b As Boolean)
+            CType(a, frmその他_洪水吐計算).BaseDispose(b)
+        End Sub
         Friend Shared Sub LoadOutputPageNo(ByVal a As System.Object)
             Dim hk As System.Object
             ' CreateSubKey opens the key or creates it if it is missing, so loading never fails

@@ -24,8 +24,8 @@ Partial Public Class frm横越流式_結果印刷
     ''' the flat line at the mean of the v values.
     ''' </summary>
     Private Sub ComputeLineCoefficients(ByVal v1 As Double, ByVal u1 As Double, ByVal v2 As Double, ByVal u2 As Double, ByRef slope As Double, ByRef offset As Double)
-        If CompatHelpers.AbsoluteValue01(u2 - u1) <= 0.000000001 Then
-            If CompatHelpers.AbsoluteValue02(v2 - v1) <= 0.000000001 Then
+        If ClassBO2Calc.Α.AbsoluteValue01(u2 - u1) <= 0.000000001 Then
+            If ClassBO2Calc.Α.AbsoluteValue02(v2 - v1) <= 0.000000001 Then
                 slope = 0
                 offset = v1
             Else
@@ -363,7 +363,7 @@ Partial Public Class frm横越流式_結果印刷
                 x1 = centerX + 3 * meta.GetScakeFactorX()
                 y1 = baseY - height
 
-                text = CompatHelpers.JoinTwoParts20(CompatHelpers.FormatValue582(_outflowEvaluation.RyuikiQinMax, "#0.0000"), "(m3/s)")
+                text = CompatHelpers.ConcatStringsA(CompatHelpers.FormatObjectText(_outflowEvaluation.RyuikiQinMax, "#0.0000"), "(m3/s)")
                 meta.Text(x1, y1, text, 8, 0)
             Case 3
                 'ハイドロ
@@ -392,8 +392,8 @@ Partial Public Class frm横越流式_結果印刷
         Dim stemX, stemTopY, stemBottomY As Double
         Dim lineGap As Double = 3.5
         Dim label As String
-        Dim blackBrush As System.Drawing.Brush = CompatHelpers.SolidBrushBlack03()
-        Dim redBrush As System.Drawing.Brush = CompatHelpers.SolidBrushRed03()
+        Dim blackBrush As System.Drawing.Brush = frm横越流式_詳細入力.τ.GetBlackBrush()
+        Dim redBrush As System.Drawing.Brush = frm横越流式_詳細入力.τ.GetRedBrush()
         Dim blueBrush As System.Drawing.Brush = CompatHelpers.SolidBrushBlue03()
         Dim greenBrush As System.Drawing.Brush = CompatHelpers.SolidBrushGreen03()
 
@@ -411,7 +411,7 @@ Partial Public Class frm横越流式_結果印刷
 
             x1 = stemX + 5
             y1 = stemTopY
-            label = CompatHelpers.JoinThreeParts73("Qi=", CompatHelpers.FormatValue852(_outflowEvaluation.RyuikiQinMax, "#0.0000"), " (m3/s)")
+            label = CompatHelpers.ConcatThreeStringsA("Qi=", CompatHelpers.FormatObjectWith(_outflowEvaluation.RyuikiQinMax, "#0.0000"), " (m3/s)")
             meta.Text(x1, y1, label, 8, 0)
 
             'Qcが設定されており、QoutがQcを超える場合には赤色で描画する
@@ -419,25 +419,25 @@ Partial Public Class frm横越流式_結果印刷
                 meta.SetColor(redBrush)
             End If
             y1 = y1 - lineGap
-            label = CompatHelpers.JoinThreeParts74("Qo=", CompatHelpers.FormatValue862(_outflowEvaluation.RyuikiQoutMax, "#0.0000"), " (m3/s)")
+            label = CompatHelpers.ConcatThreeStringsB("Qo=", CompatHelpers.FormatObjectTwo(_outflowEvaluation.RyuikiQoutMax, "#0.0000"), " (m3/s)")
 
             meta.Text(x1, y1, label, 8, 0)
             ' The colour carries over to later Text calls, so it goes back to black after each
             ' coloured label.
             meta.SetColor(blackBrush)
             x1 = stemX : y1 = y2 - 5
-            label = CompatHelpers.JoinTwoParts27(CompatHelpers.FormatValue872(qoutMax, "#0.0000"), " (m3/s)")
+            label = CompatHelpers.ConcatStringsB(CompatHelpers.FormatObjectThree(qoutMax, "#0.0000"), " (m3/s)")
             meta.Text(x1, y1, label, 8, 1)
 
             y1 = y1 - lineGap
-            label = CompatHelpers.JoinThreeParts75("{ ", CompatHelpers.FormatValue882(totalQ, "#0.0000"), " } (m3/s)")
+            label = CompatHelpers.ConcatThreeStringsC("{ ", CompatHelpers.FormatObjectFour(totalQ, "#0.0000"), " } (m3/s)")
             meta.Text(x1, y1, label, 8, 1)
 
         Else
             '画面右
             If labelY = -1 Then labelY = stemBottomY - 5
             x1 = stemX + 1 : y1 = y2
-            label = CompatHelpers.JoinTwoParts28(CompatHelpers.FormatValue892(_outflowEvaluation.QoutOfTime, "#0.0000"), " (m3/s)")
+            label = CompatHelpers.ConcatStringsC(CompatHelpers.FormatObjectText(_outflowEvaluation.QoutOfTime, "#0.0000"), " (m3/s)")
             meta.Text(x1, y1, label, 8, 6)
             meta.SetColor(blueBrush)
 
@@ -447,7 +447,7 @@ Partial Public Class frm横越流式_結果印刷
             meta.Text(x2, y1, label, 8, 6)
             meta.SetColor(blackBrush)
             y1 = y2 - 8
-            label = CompatHelpers.JoinThreeParts76("( ", CompatHelpers.FormatValue902(_outflowEvaluation.RyuikiQinMax, "#0.0000"), " ) (m3/s)")
+            label = CompatHelpers.ConcatThreeStringsD("( ", CompatHelpers.FormatObjectWith(_outflowEvaluation.RyuikiQinMax, "#0.0000"), " ) (m3/s)")
             meta.Text(x2, y1, label, 8, 6)
 
         End If
@@ -463,10 +463,10 @@ Partial Public Class frm横越流式_結果印刷
 
         Dim stemX, stemBottomX, stemBottomY As Double
         Dim label As String
-        Dim blackBrush As System.Drawing.Brush = CompatHelpers.SolidBrushBlack04()
-        Dim redBrush As System.Drawing.Brush = CompatHelpers.SolidBrushRed04()
-        Dim blueBrush As System.Drawing.Brush = CompatHelpers.SolidBrushBlue04()
-        Dim greenBrush As System.Drawing.Brush = CompatHelpers.SolidBrushGreen04()
+        Dim blackBrush As System.Drawing.Brush = frm横越流式_詳細入力.τ.GetBlackBrush()
+        Dim redBrush As System.Drawing.Brush = frm横越流式_詳細入力.τ.GetRedBrush()
+        Dim blueBrush As System.Drawing.Brush = CompatHelpers.SolidBrushBlue03()
+        Dim greenBrush As System.Drawing.Brush = CompatHelpers.SolidBrushGreen03()
 
 
         meta.Line(x1, y1, x2, y2)
@@ -479,7 +479,7 @@ Partial Public Class frm横越流式_結果印刷
 
         x1 = stemX + 1
         y1 = stemTopY
-        label = CompatHelpers.JoinTwoParts29(CompatHelpers.FormatValue912(_outflowEvaluation.QoutOfTime, "#0.0000"), " (m3/s)")
+        label = CompatHelpers.ConcatStringsD(CompatHelpers.FormatObjectTwo(_outflowEvaluation.QoutOfTime, "#0.0000"), " (m3/s)")
         meta.Text(x1, y1, label, 8, 6)
         meta.SetColor(blueBrush)
 
@@ -490,7 +490,7 @@ Partial Public Class frm横越流式_結果印刷
 
         meta.SetColor(blackBrush)
         y1 = stemTopY - 8
-        label = CompatHelpers.JoinThreeParts77("( ", CompatHelpers.FormatValue922(_outflowEvaluation.QoutMax, "#0.0000"), " )")
+        label = CompatHelpers.ConcatThreeStringsE("( ", CompatHelpers.FormatObjectThree(_outflowEvaluation.QoutMax, "#0.0000"), " )")
 
         meta.Text(x1, y1, label, 8, 6)
 
@@ -537,7 +537,7 @@ Partial Public Class frm横越流式_結果印刷
         count = AppGlobals.CutCSVline("1.0 , 1.2 , 1.2 , 1.2 ,1.2  ,1.2  ,1.2 ,1.2 ,1.2 ,1.2 ,1.2  ", factors)
         For idx = 0 To count - 1
             '列の横幅を変える
-            widths(idx) = baseWidth * CompatHelpers.ParseNumber132(factors(idx))
+            widths(idx) = baseWidth * CompatHelpers.ParseDoubleValue(factors(idx))
         Next
         For idx = 0 To count - 1
             With _sheet
@@ -883,7 +883,7 @@ Partial Public Class frm横越流式_結果印刷
         volMin = 0
         levelSpan = levelMax - levelMin
         ' A flat level range would give a zero-height window, so nothing is drawn.
-        If CompatHelpers.AbsoluteValue03(levelSpan) <= 0 Then Exit Sub
+        If ClassBO2Calc.Α.AbsoluteValue03(levelSpan) <= 0 Then Exit Sub
 
         areaFormat = ""
         volFormat = ""
@@ -917,24 +917,24 @@ Partial Public Class frm横越流式_結果印刷
         End If
         meta.Window(winLeft, winRight, winBottom, winTop)  '図形のサイズと座標の設定
 
-        tickPen = New System.Drawing.Pen(CompatHelpers.AxisTickColor(), 1)  '軸の目盛り
-        axisPen = New System.Drawing.Pen(CompatHelpers.AxisLineColor(), 2)  ' 軸のライン
+        tickPen = New System.Drawing.Pen(frm横越流式_詳細入力.τ.GetBlackColor10(), 1)  '軸の目盛り
+        axisPen = New System.Drawing.Pen(frm横越流式_詳細入力.τ.GetBlackColor23(), 2)  ' 軸のライン
 
         dashPen = New System.Drawing.Pen(CompatHelpers.DashLineColor(), 1)  ' 破線
 
         CompatHelpers.SetPenDashStyle(dashPen, System.Drawing.Drawing2D.DashStyle.Dash)
 
 
-        Dim guidePen1 As New System.Drawing.Pen(CompatHelpers.GuideLineColor1(), 1)
-        Dim guidePen2 As New System.Drawing.Pen(CompatHelpers.GuideLineColor2(), 1)
-        Dim guidePen3 As New System.Drawing.Pen(CompatHelpers.GuideLineColor3(), 1)
+        Dim guidePen1 As New System.Drawing.Pen(CompatHelpers.GetLightGrayColor3(), 1)
+        Dim guidePen2 As New System.Drawing.Pen(CompatHelpers.GetLightGrayColorAlt(), 1)
+        Dim guidePen3 As New System.Drawing.Pen(CompatHelpers.GetLightGrayColorSecond(), 1)
 
-        Dim guidePen4 As New System.Drawing.Pen(CompatHelpers.GuideLineColor4(), 1)
-        Dim volumePen As New System.Drawing.Pen(CompatHelpers.VolumeLineColor(), 2)
+        Dim guidePen4 As New System.Drawing.Pen(CompatHelpers.GetLightGrayColorThird(), 1)
+        Dim volumePen As New System.Drawing.Pen(CompatHelpers.GetBlueColor(), 2)
 
-        Dim areaPen As New System.Drawing.Pen(CompatHelpers.AreaLineColor(), 2)
+        Dim areaPen As New System.Drawing.Pen(CompatHelpers.GetRedColor(), 2)
 
-        labelBrush = CompatHelpers.LabelBrush()
+        labelBrush = frm横越流式_詳細入力.τ.GetBlackBrush()
 
         subLabelBrush = CompatHelpers.SubLabelBrush()
         volumeTitleBrush = CompatHelpers.VolumeTitleBrush()
@@ -985,7 +985,7 @@ Partial Public Class frm横越流式_結果印刷
 
 
                         py1 = (levelMin) - (30 * (meta.GetScakeFactorY()))   '-Y方向
-                        meta.Text(px1, py1, CompatHelpers.FormatAxisValue1((px1), areaFormat), 8, 1, 0)
+                        meta.Text(px1, py1, CompatHelpers.FormatObjectText((px1), areaFormat), 8, 1, 0)
                     End If
                 Next
 
@@ -1026,7 +1026,7 @@ Partial Public Class frm横越流式_結果印刷
 
 
                 py1 = (volAxisY) - (30 * (meta.GetScakeFactorY()))   '-Y方向
-                meta.Text(px1 * volScale, py1, CompatHelpers.FormatAxisValue2((px1), volFormat), 8, 1, 0)
+                meta.Text(px1 * volScale, py1, CompatHelpers.FormatObjectWith((px1), volFormat), 8, 1, 0)
             End If
         Next
 
@@ -1056,7 +1056,7 @@ Partial Public Class frm横越流式_結果印刷
 
                 px1 = (-60 * (meta.GetScakeFactorX())) + areaMin '-X方向
 
-                meta.Text((px1), py1, CompatHelpers.FormatAxisValue3((py1), levelFormat), 8, 5, 0)
+                meta.Text((px1), py1, CompatHelpers.FormatObjectTwo((py1), levelFormat), 8, 5, 0)
 
 
             End If
@@ -1119,8 +1119,8 @@ Partial Public Class frm横越流式_結果印刷
         Dim row As Integer = 1 : Dim col As Integer = 1
 
         ' The page number is converted to full-width characters to match the full-width title.
-        title = CompatHelpers.ConcatTitle(CompatHelpers.ConvertStringWidth(CompatHelpers.NumberToText(_pageIndex), VbStrConv.Wide, 0), "．洪水調節計算結果（雨量・水位・流量）グラフ")
-        cell = GetCellAddress(row, col)
+        title = CompatHelpers.ConcatStringsE(CompatHelpers.ConvertStringWidth(CompatHelpers.DoubleToText(_pageIndex), VbStrConv.Wide, 0), "．洪水調節計算結果（雨量・水位・流量）グラフ")
+        cell = セル位置(row, col)
         SetCellText(cell, title, "")
 
         SetCellFont(cell, 12, True)
@@ -1131,9 +1131,9 @@ Partial Public Class frm横越流式_結果印刷
         Dim graphColumns As Integer = 11
         DrawAllPondGraphs()
         col = 2
-        cell = GetCellAddress(row, col)
+        cell = セル位置(row, col)
         AddLogoSpanCell(cell, graphRows, graphColumns)
-        SetupPrintPage(CompatHelpers.ToInteger(_currentTag), 0, True)
+        SetupPrintPage(CompatHelpers.ObjectToInteger(_currentTag), 0, True)
     End Sub
 
 End Class

@@ -179,7 +179,7 @@ Partial Public Class frm横越流式_結果印刷
 								Call RemoveSheetByName("貯留浸透併用（オンサイト）")
 								
 								Call UpdatePrintProgress(1, 3, 0)
-								Call FindOnSitePeakValues(PondTmp2, PondTimeTmp2, PondTmp3, PondTimeTmp3)
+								Call FindPeakValues(PondTmp2, PondTimeTmp2, PondTmp3, PondTimeTmp3)
 
 								Call UpdatePrintProgress(2, 3, 0)
 								Call WriteOnSitePeak(PondTmp2, PondTimeTmp2, PondTmp3, PondTimeTmp3)

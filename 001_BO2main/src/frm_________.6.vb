@@ -26,14 +26,14 @@ Partial Public Class frm横越流式_結果印刷
         sx = 1
         sy = 1
         Wk = "流出抑制評価"
-        Sheet = Sheet_Get(sx, sy)
+        Sheet = セル位置(sx, sy)
         Call SetCellFont(Sheet, 13.0F, True)
         Call SetCellText(Sheet, Wk, "")
 
         sx = sx + 2
         sy = 2
         Wk = "【 数値：流量(m3/s) 、" & "(数値)：各池最大の放流量 、" & "｛数値}：施設無し流量 、" & " 数値=Time：Time時の流量(m3/s) 】"
-        Sheet = Sheet_Get(sx, sy)
+        Sheet = セル位置(sx, sy)
         Call SetCellText(Sheet, Wk, "")
 
         sx = sx + 2
@@ -42,18 +42,18 @@ Partial Public Class frm横越流式_結果印刷
 
         If Bo2data.PondDansu = 1 Then
             Call DrawPondGraph()
-            Sheet = Sheet_Get(sx, sy)
+            Sheet = セル位置(sx, sy)
             Call AddLogoSpanCell(Sheet, 40, 10)
         Else
             ' With several ponds, an _activePondJ above 1 draws only that one graph; 1 or below
             ' draws every pond.
             If _activePondJ > 1 Then
                 Call DrawPondGraph()
-                Sheet = Sheet_Get(sx, sy)
+                Sheet = セル位置(sx, sy)
                 Call AddLogoSpanCell(Sheet, 40, 10)
             Else
                 Call DrawAllPondGraphs()
-                Sheet = Sheet_Get(sx, sy)
+                Sheet = セル位置(sx, sy)
                 ' Drawing all ponds passes 59 instead of the 40 used for a single graph.
                 Call AddLogoSpanCell(Sheet, 59, 10)
             End If

@@ -366,6 +366,13 @@ Module AppGlobals
         End Try
     End Sub
 
+    'ハイドロファイルのデータを池の流入ハイドログラフにする（属性 1 の池）
+    Public Sub SetHdgDataToPond(ByVal HdgData As BO2main.ClassBO2Data.ClsHdgData, ByVal Pond As BO2main.ClassBO2Data.ClsBo2Data.ClsPondOneData)
+        Pond.HdgStepTime = HdgData.StepTime
+        Pond.HdgContinueTime = HdgData.ContinueTime
+        Pond.HdgData = New List(Of Double)(HdgData.HdgData)
+    End Sub
+
     ''' <summary>
     ''' RetText must have a slot for every field. A line with more fields than slots throws
     ''' IndexOutOfRangeException. Returns the number of fields found.
