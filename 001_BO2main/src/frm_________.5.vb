@@ -587,9 +587,9 @@ Partial Public Class frm横越流式_結果印刷
 
             excelApp.Application.DisplayAlerts = True
             excelApp.Quit
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            If System.Runtime.InteropServices.Marshal.IsComObject(workbookSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
+            If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+            If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
 
             Return True
 
@@ -600,7 +600,7 @@ Partial Public Class frm横越流式_結果印刷
                 Try
                     excelApp.Quit
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
                 End Try
             End If
         End Try
@@ -637,9 +637,9 @@ Partial Public Class frm横越流式_結果印刷
 
             excelApp.Application.DisplayAlerts = True
             excelApp.Quit
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            If System.Runtime.InteropServices.Marshal.IsComObject(workbookSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
+            If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+            If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
 
             Return True
 
@@ -650,7 +650,7 @@ Partial Public Class frm横越流式_結果印刷
                 Try
                     excelApp.Quit
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
                 End Try
             End If
         End Try

@@ -206,7 +206,7 @@ Partial Public Class frm横越流式_詳細入力
     End Sub
 
 
-    Private Sub ValidateOnClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.Closing, Fs7.LeaveCell, PopupMenu5.Opening, Fs9.Change
+    Private Sub ValidateOnClosing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing, PopupMenu5.Opening
 
         ' Static, so the flag lasts between events on this form; it stops a check already under
         ' way from starting again if C, ra or the button click raises one of the handled events.

@@ -12,7 +12,7 @@ Partial Public Class frm横越流式_詳細入力
     '*******************************************************************************
 #End Region
 
-    Private Sub OnTabSelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub OnTabSelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
 
 
         Dim tname As String = sender.selectedtab.text
@@ -64,7 +64,7 @@ Partial Public Class frm横越流式_詳細入力
 
     End Sub
 
-    Private Sub OnTabSelecting(sender As Object, e As TabControlCancelEventArgs)
+    Private Sub OnTabSelecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl1.Selecting
 
         '******************************************************************************************************************
         '   処理内容　：　クリックされたタブを表示させる（河道に流入する流量を手入力にしている場合のみの制御)
@@ -110,6 +110,7 @@ Partial Public Class frm横越流式_詳細入力
                 AddHandler rd.CheckedChanged, AddressOf MarkDirtyOnChoiceChange
 
             End If
+            If ctl.HasChildren Then HookInputControls(ctl.Controls)
         Next ctl
 
 

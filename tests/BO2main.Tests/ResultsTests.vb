@@ -57,8 +57,25 @@ Public Class ResultsTests
             Assert.Contains(Format(ana.QoMax, "#0.0000"), basis)
             Assert.Contains(Format(ana.pHMax, "#0.000"), basis)
             Assert.Contains("流出抑制評価", SheetText(form, "流出抑制評価"))
+            ' 印刷プレビュー：帳票を xls に書いて Excel（代用品）に渡す
+            Dim xls As String = IO.Path.Combine(AppGlobals.TempFolder, "Temp$$$$.xls")
+            IO.File.Delete(xls)
+            form.Button1.PerformClick()
+            Using stream As New IO.FileStream(xls, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim book As New NPOI.HSSF.UserModel.HSSFWorkbook(stream)
+                Assert.Equal({"計算根拠", "流出抑制評価"}, Enumerable.Range(0, book.NumberOfSheets).Select(Function(i) book.GetSheetName(i)).ToArray())
+            End Using
         Finally
             form.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub 入力の済んでいない池の計算結果の出力は断る()
+        Using frm = PondWindowTests.OpenWindow()
+            Dim refused = Answering(Sub() PondWindowTests.ChooseOnPond(frm, 1, frm.計算結果の出力), Function(f) "OK")
+            Assert.Contains("詳細データの入力を行ってから", refused.Single())
+            Assert.Empty(Application.OpenForms.OfType(Of frm横越流式_結果印刷)())
+        End Using
     End Sub
 End Class

@@ -52,6 +52,13 @@ Public Class SimpleMethodTests
             Assert.Same(frm.TabPage3, frm.TabControl1.SelectedTab)
             Assert.NotNull(frm.PictureBox2.Image)
         End Using
+        ' 開き直すと保存した入力と結果が表示される
+        Using frm As New frmその他_簡便計算
+            frm.Show()
+            Assert.Equal("0.125", frm.TextBox4.Text)
+            Assert.Equal("宅地", frm.Sheet1.Cells(1, 0).Text)
+            Assert.NotNull(frm.PictureBox2.Image)
+        End Using
     End Sub
 
     <Fact>
