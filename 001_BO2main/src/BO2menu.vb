@@ -69,7 +69,6 @@ Public Class BO2menu
         If Not ClosePondWindow() Then Exit Sub
         If LoadBo2data(loadFlag, filePath) = 0 Then
             SetHistoryPathNameToReg(Bo2data.DataFilePath)
-            SetHistoryMenu()
             JobDataChangeFlag = False
             Me.Text = TitleName & " : " & Bo2data.DataFilePath
             OpenPondWindow()
@@ -79,7 +78,6 @@ Public Class BO2menu
     Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles 上書き保存ToolStripMenuItem.Click, 名前を付けて保存ToolStripMenuItem.Click
         SaveBo2Data(sender Is 上書き保存ToolStripMenuItem)
         JobDataChangeFlag = False
-        SetHistoryMenu()
         If Bo2data.DataFilePath <> "" Then Me.Text = TitleName & " : " & Bo2data.DataFilePath
     End Sub
 
@@ -93,8 +91,8 @@ Public Class BO2menu
         Me.Close()
     End Sub
 
-    'ファイルメニューの StartPosInFileMenu の位置に履歴を並べる
-    Private Sub SetHistoryMenu()
+    'ファイルメニューの StartPosInFileMenu の位置に履歴を並べる（開くたびに最新の履歴）
+    Private Sub SetHistoryMenu() Handles ファイルToolStripMenuItem.DropDownOpening
         Dim items As ToolStripItemCollection = ファイルToolStripMenuItem.DropDownItems
         Do While items(StartPosInFileMenu) IsNot ToolStripSeparator2
             items.RemoveAt(StartPosInFileMenu)

@@ -113,7 +113,7 @@ Partial Public Class frm横越流式_結果印刷
         End With
         For Each item As String() In items
             SetCellTextAt(posH, 1, item(0))
-            SetCellTextAt(posH, 5, item(1), "R")
+            SetCellTextAt(posH, 5, item(1))
             SetCellTextAt(posH, 7, item(2))
             posH += 1
         Next

@@ -979,7 +979,7 @@ Partial Public Class frm横越流式_詳細入力
             New Image() {My.Resources.Resources._1_一定量差引モデル入力ガイド図, My.Resources.Resources._2_砕石空隙貯留_底面浸透_,
                          My.Resources.Resources._3_砕石空隙貯留_トレンチ_入力ガイド図, My.Resources.Resources._4_砕石空隙貯留_円筒ます_入力ガイド図,
                          My.Resources.Resources._5_砕石空隙貯留_正方形ます_入力ガイド図, My.Resources.Resources._6_大型貯留槽_矩形_入力ガイド図,
-                         My.Resources.Resources._5_砕石空隙貯留_矩形ます_}(Math.Max(0, Math.Min(6, _sintouInput.SintouNo - 1))))
+                         My.Resources.Resources.浸透施設}(Math.Max(0, Math.Min(6, _sintouInput.SintouNo - 1))))
         Call rd(False)
         _isShowing = False
     End Sub

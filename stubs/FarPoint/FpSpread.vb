@@ -258,7 +258,7 @@ Namespace FarPoint.Win.Spread
                     Dim w = CInt(sh.ColumnWidth(c))
                     Dim sp = sh.FindSpan(r, c)
                     If sp Is Nothing Then
-                        PaintOneCell(g, sh, r, c, New Rectangle(x, y, w, h))
+                        PaintOneCell(g, sh, r, c, New Rectangle(x, y, w, h), OverflowWidth(sh, r, c, w))
                     ElseIf drawn.Add(sp) Then
                         PaintOneCell(g, sh, sp.Row, sp.Column, CellRect(sh, sp.Row, sp.Column))
                     End If
@@ -295,10 +295,23 @@ Namespace FarPoint.Win.Spread
             g.Restore(st)
         End Sub
 
-        Private Sub PaintOneCell(g As Graphics, sh As SheetView, r As Integer, c As Integer, rect As Rectangle)
+        ' 左寄せの文字は、右の空いたセルへはみ出して表示する
+        Private Function OverflowWidth(sh As SheetView, r As Integer, c As Integer, w As Integer) As Integer
+            Dim d = sh.GetData(r, c, False)
+            If d Is Nothing OrElse Not TypeOf d.Value Is String OrElse d.CellType IsNot Nothing OrElse
+               (d.HorizontalAlignment <> CellHorizontalAlignment.General AndAlso d.HorizontalAlignment <> CellHorizontalAlignment.Left) Then Return w
+            Dim cc = c + 1
+            While cc < sh.ColumnCount AndAlso sh.FindSpan(r, cc) Is Nothing AndAlso Convert.ToString(If(sh.GetData(r, cc, False)?.Value, "")) = ""
+                w += CInt(sh.ColumnWidth(cc)) : cc += 1
+            End While
+            Return w
+        End Function
+
+        Private Sub PaintOneCell(g As Graphics, sh As SheetView, r As Integer, c As Integer, rect As Rectangle, Optional textWidth As Integer = 0)
             Dim d = If(sh.GetData(r, c, False), New CellData)
             Dim st = g.Save()
-            g.IntersectClip(rect)
+            Dim textRect As New Rectangle(rect.X, rect.Y, Math.Max(rect.Width, textWidth), rect.Height)
+            g.IntersectClip(textRect)
             If Not d.BackColor.IsEmpty Then
                 Using b As New SolidBrush(d.BackColor) : g.FillRectangle(b, rect) : End Using
             End If
@@ -308,7 +321,7 @@ Namespace FarPoint.Win.Spread
                 Dim ap As New Appearance With {.BackColor = If(d.BackColor.IsEmpty, Color.White, d.BackColor),
                     .ForeColor = If(d.ForeColor.IsEmpty, ForeColor, d.ForeColor), .Font = If(d.Font, Font), .HorizontalAlignment = d.HorizontalAlignment}
                 Dim ct = If(d.CellType, If(TypeOf d.Value Is Image, DirectCast(_imageType, ICellType), _textType))
-                ct.PaintCell(g, rect, ap, d.Value, r = sh.ActiveRow AndAlso c = sh.ActiveColumn, sh.Protect, 1.0F)
+                ct.PaintCell(g, If(IsNumeric(d.Value), rect, textRect), ap, d.Value, r = sh.ActiveRow AndAlso c = sh.ActiveColumn, sh.Protect, 1.0F)
             End If
             If d.Border IsNot Nothing Then
                 If d.Border.Left IsNot Nothing Then g.DrawLine(Pens.Black, rect.Left, rect.Top, rect.Left, rect.Bottom - 1)
