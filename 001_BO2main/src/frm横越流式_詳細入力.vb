@@ -1229,23 +1229,7 @@ Partial Public Class frm横越流式_詳細入力
         For r As Integer = 0 To last
             jisseki.RainFall.Add(New ClsJisekiKouu.ClsRainFall With {.Rain = Val(セルの文字(Sheet3, r, 1)), .TimeMM = r * stepTime})
         Next
-        Using dlg As New SaveFileDialog
-            dlg.InitialDirectory = AppGlobals.TableFolderARF
-            dlg.Filter = "実績降雨ファイル(*.ARF)|*.ARF|すべてのファイル(*.*)|*.*"
-            dlg.FilterIndex = 1
-            dlg.Title = "実績降雨ファイルの保存先を指定してください"
-            dlg.OverwritePrompt = True
-            dlg.RestoreDirectory = True
-            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-            Try
-                Using sw As New IO.StreamWriter(dlg.FileName, False, New System.Text.UTF8Encoding(False))
-                    Call New System.Xml.Serialization.XmlSerializer(GetType(ClsJisekiKouu)).Serialize(sw, jisseki)
-                End Using
-            Catch ex As Exception
-                MsgBox("保存中にエラーが発生しました" & vbCrLf & ex.Message)
-            End Try
-        End Using
-        Call 実績降雨ファイルの一覧()
+        If テーブルファイルを保存(AppGlobals.TableFolderARF, "実績降雨ファイル(*.ARF)|*.ARF", "実績降雨ファイル", jisseki) Then Call 実績降雨ファイルの一覧()
 
     End Sub
 
@@ -1307,24 +1291,31 @@ Partial Public Class frm横越流式_詳細入力
             hdg.HdgData.Add(Val(セルの文字(Sheet4, r, 1)))
         Next
         hdg.ContinueTime = CInt(Math.Ceiling(last * hdg.StepTime / 60.0))
+        テーブルファイルを保存(AppGlobals.TableFolderHDG, "ハイドロファイル(*.HDG)|*.HDG", "ハイドロファイル", hdg)
+
+    End Sub
+
+    'テーブルファイル（.ARF、.HDG）の保存：保存先を選び、XML（UTF-8）で書く
+    Private Function テーブルファイルを保存(ByVal folder As String, ByVal filter As String, ByVal kind As String, ByVal data As Object) As Boolean
         Using dlg As New SaveFileDialog
-            dlg.InitialDirectory = AppGlobals.TableFolderHDG
-            dlg.Filter = "ハイドロファイル(*.HDG)|*.HDG|すべてのファイル(*.*)|*.*"
+            dlg.InitialDirectory = folder
+            dlg.Filter = filter & "|すべてのファイル(*.*)|*.*"
             dlg.FilterIndex = 1
-            dlg.Title = "ハイドロファイルの保存先を指定してください"
+            dlg.Title = kind & "の保存先を指定してください"
             dlg.OverwritePrompt = True
             dlg.RestoreDirectory = True
-            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return False
             Try
                 Using sw As New IO.StreamWriter(dlg.FileName, False, New System.Text.UTF8Encoding(False))
-                    Call New System.Xml.Serialization.XmlSerializer(GetType(ClsHdgData)).Serialize(sw, hdg)
+                    Call New System.Xml.Serialization.XmlSerializer(data.GetType()).Serialize(sw, data)
                 End Using
             Catch ex As Exception
                 MsgBox("保存中にエラーが発生しました" & vbCrLf & ex.Message)
+                Return False
             End Try
         End Using
-
-    End Sub
+        Return True
+    End Function
 
     Private Sub OnAddSintouClick(sender As Object, e As EventArgs) Handles Button21.Click
 

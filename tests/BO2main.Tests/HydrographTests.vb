@@ -38,22 +38,7 @@ Public Class HydrographTests
     'ReadHdgFile が出す「…を読み込みます」のメッセージを閉じながら読む
     Private Shared Function ReadHdg(ByVal path As String) As ClsHdgData
         Dim hdg As ClsHdgData = Nothing
-        Dim closed As Integer = 0
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.Modal Then
-                                            closed += 1
-                                            f.Close()
-                                        End If
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            AppGlobals.ReadHdgFile(path, hdg)
-        Finally
-            closer.Dispose()
-        End Try
+        Dim closed As Integer = Answering(Sub() AppGlobals.ReadHdgFile(path, hdg), Function(f) "").Count
         Assert.Equal(1, closed)
         Return hdg
     End Function

@@ -103,25 +103,14 @@ Public Class SimpleMethodTests
         Using frm = OpenForm()
             TypeBasicInputs(frm)
             ' 断りのメッセージ（MsgBox）を閉じる
-            Dim shown As Integer = 0
-            Dim closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot frm).ToList()
-                                            shown += 1
-                                            f.Close()
-                                        Next
-                                    End Sub
-            Try
-                closer.Start()
-                For Each bad In {"abc", ""}
-                    frm.TabControl1.SelectedTab = frm.TabPage2
-                    frm.TextBox4.Text = bad
-                    frm.Button1.PerformClick()
-                    Assert.Same(frm.TabPage1, frm.TabControl1.SelectedTab)
-                Next
-            Finally
-                closer.Dispose()
-            End Try
+            Dim shown = Answering(Sub()
+                                      For Each bad In {"abc", ""}
+                                          frm.TabControl1.SelectedTab = frm.TabPage2
+                                          frm.TextBox4.Text = bad
+                                          frm.Button1.PerformClick()
+                                          Assert.Same(frm.TabPage1, frm.TabControl1.SelectedTab)
+                                      Next
+                                  End Sub, Function(f) "").Count
             Assert.Equal(2, shown)
             Assert.False(AppGlobals.Bo2data.KanbenData.EffectiveData)
             Assert.False(AppGlobals.JobDataChangeFlag)

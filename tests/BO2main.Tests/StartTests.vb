@@ -22,23 +22,12 @@ Public Class StartTests
     <Fact>
     Public Sub ライセンスが確認できなければ案内を出して起動しない()
         Dim saved As String = Environment.CurrentDirectory
-        Dim shown As Boolean = False
-        ' 案内（ShowURL）が表示されたら「終了」を押す
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    Dim dlg As ShowURL = Application.OpenForms.OfType(Of ShowURL)().FirstOrDefault()
-                                    If dlg IsNot Nothing Then
-                                        shown = True
-                                        dlg.btEnd.PerformClick()
-                                    End If
-                                End Sub
         Try
             Environment.CurrentDirectory = IO.Path.GetTempPath()
-            closer.Start()
-            Assert.False(New StartTrial().TryStart())
-            Assert.True(shown)
+            ' 案内（ShowURL）が表示されたら「終了」を押す
+            Dim seen = Answering(Sub() Assert.False(New StartTrial().TryStart()), Function(f) If(TypeOf f Is ShowURL, "終了", ""))
+            Assert.Contains(seen, Function(t) t.Contains("ユーザーライセンス管理ツール"))
         Finally
-            closer.Dispose()
             Environment.CurrentDirectory = saved
         End Try
     End Sub
