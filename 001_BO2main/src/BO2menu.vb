@@ -76,6 +76,14 @@ Public Class BO2menu
     End Sub
 
     Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles 上書き保存ToolStripMenuItem.Click, 名前を付けて保存ToolStripMenuItem.Click
+        '横越流式計算が開いていれば、その物件名・会社名・出力間隔を案件に写してから保存する
+        If 厳密解法FrmFlag Then
+            With 厳密解法Frm
+                Bo2data.JobName = .TextBox1.Text
+                Bo2data.CompanyName = .TextBox2.Text
+                Bo2data.prnIntervalTime = CInt(.TextBox3.Text)
+            End With
+        End If
         SaveBo2Data(sender Is 上書き保存ToolStripMenuItem)
         JobDataChangeFlag = False
         If Bo2data.DataFilePath <> "" Then Me.Text = TitleName & " : " & Bo2data.DataFilePath
@@ -89,6 +97,11 @@ Public Class BO2menu
 
     Private Sub OnExitClick(sender As Object, e As EventArgs) Handles 終了ToolStripMenuItem.Click
         Me.Close()
+    End Sub
+
+    '終了の前に横越流式計算を閉じる（保存の確認で取り消されたら終了しない）
+    Private Sub BO2menu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = e.Cancel OrElse Not ClosePondWindow()
     End Sub
 
     'ファイルメニューの StartPosInFileMenu の位置に履歴を並べる（開くたびに最新の履歴）

@@ -61,4 +61,52 @@ Public Class StartTests
             IO.File.Delete(path)
         End Try
     End Sub
+
+    ' 横越流式計算に物件名を打ち、メインメニューの上書き保存で同じファイルに二度保存する
+    <Fact>
+    Public Sub 上書き保存で横越流式計算の物件名を同じファイルに保存し直す()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".BO2")
+        AppGlobals.GetHistoryPathNameToReg()
+        Dim menu As New BO2menu()
+        Try
+            menu.Show()
+            menu.新規作成ToolStripMenuItem.PerformClick()
+            With AppGlobals.Bo2data
+                .DataFilePath = path
+                .DataPathName = IO.Path.GetDirectoryName(path)
+                .DataFileName = IO.Path.GetFileName(path)
+            End With
+            For Each name As String In {"一回目の案件", "二回目の案件"}
+                AppGlobals.厳密解法Frm.TextBox1.Text = name
+                AppGlobals.厳密解法Frm.TextBox3.Text = "20"
+                Dim seen = Answering(Sub() menu.上書き保存ToolStripMenuItem.PerformClick(), Function(f) "OK")
+                Assert.DoesNotContain(seen, Function(t) t.Contains("エラー"))
+            Next
+            Assert.Equal(0, AppGlobals.LoadBo2data(True, path))
+            Assert.Equal("二回目の案件", AppGlobals.Bo2data.JobName)
+            Assert.Equal(20, AppGlobals.Bo2data.prnIntervalTime)
+        Finally
+            menu.Close()
+            IO.File.Delete(path)
+        End Try
+    End Sub
+
+    ' 修正された案件があれば、メインメニューを閉じる前に保存を尋ね、キャンセルなら両方の画面を残す
+    <Fact>
+    Public Sub 修正された案件はメインメニューを閉じる前に保存を尋ねる()
+        Dim menu As New BO2menu()
+        Try
+            menu.Show()
+            menu.新規作成ToolStripMenuItem.PerformClick()
+            AppGlobals.JobDataChangeFlag = True
+            Dim asked = Answering(Sub() menu.終了ToolStripMenuItem.PerformClick(), Function(f) "Cancel")
+            Assert.Contains("保存しますか", asked.Single())
+            Assert.True(menu.Visible)
+            Assert.True(AppGlobals.厳密解法FrmFlag)
+        Finally
+            AppGlobals.JobDataChangeFlag = False
+            menu.Close()
+        End Try
+        Assert.False(AppGlobals.厳密解法FrmFlag)
+    End Sub
 End Class

@@ -107,7 +107,7 @@ Module AppGlobals
                 If System.IO.File.Exists(SaveFileName) Then
                     ' The old file goes to the Recycle Bin rather than being overwritten, so the
                     ' earlier version can still be recovered.
-                    BO2main.My.Computer.FileSystem.DeleteFile(SaveFileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                    Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(SaveFileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 End If
                 ' The date is set before serializing so that it is written into the file.
                 Bo2data.DateOfDataSave = DateTime.Today
