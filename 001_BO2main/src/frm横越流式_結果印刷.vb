@@ -4,7 +4,7 @@ Imports BochoApp
 Partial Public Class frm横越流式_結果印刷
 
     '帳票のシート（計算の種類ごと）
-    Private Shared ReadOnly PondSheets() As String = {"計算根拠", "流出抑制評価"}
+    Private Shared ReadOnly PondSheets() As String = {"計算根拠", "流出抑制評価", "洪水調節計算結果", "水位・貯留量", "雨量・水位・流量"}
     Private Shared ReadOnly KanbenSheets() As String = {"表紙", "貯留単独", "浸透単独", "貯留浸透併用（オンサイト）", "貯留浸透併用（オフサイト）", "静岡県土地利用事業", "貯留計算 (詳細)"}
     Private Shared ReadOnly KozuiBakiSheets() As String = {"表紙", "矩形形状", "台形形状", "排水塔形式", "越流堰"}
     Private Shared ReadOnly KozuiTotatuSheets() As String = {"表紙", "洪水到達時間"}
@@ -33,6 +33,7 @@ Partial Public Class frm横越流式_結果印刷
         Else
             CalculatePond()
             CreateSheets(PondSheets)
+            PrintPondResults()
             PrintFloodPondReport()
             PrintFlowReport(PondSheets(1))
         End If
@@ -129,6 +130,78 @@ Partial Public Class frm横越流式_結果印刷
                 posH += 1
             Next
         Next
+    End Sub
+#End Region
+
+#Region "洪水調節計算結果"
+    '時刻ごとの表と二つの図（計算根拠の FormatSheetsForPrint が改ページを入れるので、その前に書く）
+    Private Sub PrintPondResults()
+        _pondData = AppGlobals.Bo2data.GetPondOneData(_activePondJ)
+        _anaPondOne = ClassBO2Calc.GetAnaPond()
+        PrintPondTimeSeries(PondSheets(2))
+        PrintWaterLevelSheet(PondSheets(3))
+        CreateReportGraph(PondSheets(4))
+    End Sub
+
+    '印刷する時刻（MarkYokoBosaiOutputFlags）の横越流の計算結果：見出しは H1、各行は L（改ページで見出しを繰り返す）
+    Private Sub PrintPondTimeSeries(ByVal sheetName As String)
+        Dim records As List(Of ClassBO2Calc.ClsBo2AnaData.ClsAnaYokoBosaiCyosetu) = _anaPondOne.AnaYokoBosaiCyosetu
+        Dim outputFlags(records.Count - 1) As Boolean
+        Dim peakIndex As Long = MarkYokoBosaiOutputFlags(records(records.Count - 1).Time, outputFlags)
+        Dim rainPeakTime As Long = -1
+        Dim rainPeak, rainPeakRi, rainPeakQo As Double
+        Dim rainStep As Integer
+        Dim row As Integer = 1
+
+        ActivateNamedSheet(sheetName)
+        SetCellTextAt(row, 1, CompatHelpers.ConvertStringWidth(CStr(_pageIndex), VbStrConv.Wide, 0) & "．洪水調節計算結果")
+        SetCellFontAt(row, 1, 12, True)
+        _pageIndex += 1
+        row += 2
+        SetCellTextAt(row, 2, "【 Qi：流入量、Qo：河道下流の流量、Sq：越流量、Ho：河道水位、Hm：河道の最高水位、H：池の水位、F：水面積、V：貯留量、Qout：放流量、Qsin：浸透量 】")
+        row += 1
+        SetCellTextAt(row, 2, "【 赤字：最大貯留量、青字：降雨ピーク 】")
+        '雨から計算した池は降雨ピーク
+        If _anaPondOne.AnaRainHakei.Count > 1 Then
+            FindPeakRainfall(rainPeakTime, rainPeak, rainPeakRi, rainPeakQo, rainStep)
+            row += 1
+            SetCellTextAt(row, 2, "降雨ピーク：" & rainPeakTime & "分　雨量 " & Format(rainPeak, "#0.00") & "(mm)　降雨強度 " & Format(rainPeakRi, "#0.00") & "(mm/hr)　流量 " & Format(rainPeakQo, "#0.0000") & "(m3/s)　降雨の時間刻み " & rainStep & "分")
+        End If
+
+        row += 2
+        Dim header() As String = {"時間(分)", "Qi(m3/s)", "Qo(m3/s)", "Sq(m3/s)", "Ho(m)", "Hm(m)", "H(m)", "F(m2)", "V(m3)", "Qout(m3/s)", "Qsin(m3/s)"}
+        SetRowLabelAt(row, 0, "H1")
+        For col As Integer = 0 To header.Length - 1
+            SetCellTextAt(row, col + 1, header(col), "C")
+        Next
+        For idx As Integer = 0 To records.Count - 1
+            If Not outputFlags(idx) Then Continue For
+            row += 1
+            SetRowLabelAt(row, 0, "L")
+            With records(idx)
+                Dim values() As String = {CStr(.Time), Format(.Qi, "#0.0000"), Format(.Qo, "#0.0000"), Format(.Sq, "#0.0000"), Format(.Ho, "#0.000"), Format(.Hm, "#0.000"),
+                                          Format(.PondH, "#0.000"), Format(.PondS, "#0.000"), Format(.PondV, "#0.000"), Format(.Qout, "#0.0000"), Format(.QoutSin, "#0.0000")}
+                For col As Integer = 0 To values.Length - 1
+                    SetCellTextAt(row, col + 1, values(col), "R")
+                Next
+                If .Time = rainPeakTime Then SetCellForeColorAt(row, 1, Color.Blue)
+            End With
+            If idx = peakIndex Then SetCellForeColorAt(row, 9, Color.Red)
+        Next
+        _sheet.RowCount = Math.Max(_sheet.RowCount, row + 1)
+        SetColumnWidths(1)
+        SetupPrintPage(CInt(_currentTag), 0)
+    End Sub
+
+    '池の形状（水位・面積・貯留量）の図
+    Private Sub PrintWaterLevelSheet(ByVal sheetName As String)
+        ActivateNamedSheet(sheetName)
+        SetCellTextAt(1, 1, CompatHelpers.ConvertStringWidth(CStr(_pageIndex), VbStrConv.Wide, 0) & "．調節池の水位・面積・貯留量")
+        SetCellFontAt(1, 1, 12, True)
+        _pageIndex += 1
+        DrawWaterLevelGraph(1, _pondData.PondShapeTaisa)
+        AddLogoSpanCell(セル位置(3, 2), 50, 11)
+        SetupPrintPage(CInt(_currentTag), 0, True)
     End Sub
 #End Region
 

@@ -40,15 +40,22 @@ Public Class ResultsTests
         Return text.ToString()
     End Function
 
-    <Fact>
-    Public Sub 計算結果の出力は池を計算して帳票に結果を書く()
+    ' 池の窓が開くのと同じく、計算結果の出力の画面を開く（計算書出力間隔 interval 分）
+    Private Shared Function ShowReport(Optional ByVal interval As Integer = 30) As frm横越流式_結果印刷
         AppGlobals.Bo2data = NewJob()
+        AppGlobals.Bo2data.prnIntervalTime = interval
         AppGlobals.modCommon = New ClsIniSettei
         AppGlobals.Bo2solve = New ClassBO2Calc.ClsBo2AnaData
         AppGlobals.TempFolder = IO.Path.GetTempPath()
         Dim form As New frm横越流式_結果印刷
+        form.Show()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub 計算結果の出力は池を計算して帳票に結果を書く()
+        Dim form = ShowReport()
         Try
-            form.Show()
             Assert.Equal(9, AppGlobals.Bo2data.GetPondStatus(1))
             Dim ana As ClassBO2Calc.ClsBo2AnaData.ClsAnaPondOne = ClassBO2Calc.GetAnaPond()
             Dim basis As String = SheetText(form, "計算根拠")
@@ -63,11 +70,39 @@ Public Class ResultsTests
             form.Button1.PerformClick()
             Using stream As New IO.FileStream(xls, IO.FileMode.Open, IO.FileAccess.Read)
                 Dim book As New NPOI.HSSF.UserModel.HSSFWorkbook(stream)
-                Assert.Equal({"計算根拠", "流出抑制評価"}, Enumerable.Range(0, book.NumberOfSheets).Select(Function(i) book.GetSheetName(i)).ToArray())
+                Assert.Equal({"計算根拠", "流出抑制評価", "洪水調節計算結果", "水位・貯留量", "雨量・水位・流量"}, Enumerable.Range(0, book.NumberOfSheets).Select(Function(i) book.GetSheetName(i)).ToArray())
             End Using
         Finally
             form.Close()
         End Try
+    End Sub
+
+    ' 洪水調節計算結果の表：計算書出力間隔ごとの時刻、最大貯留量の前後５つと最後の時刻
+    <Fact>
+    Public Sub 洪水調節計算結果は出力間隔の時刻と最大貯留量の前後を並べる()
+        Dim counts As New List(Of Integer)
+        For Each interval As Integer In {10, 30}
+            Dim form = ShowReport(interval)
+            Try
+                Dim records = ClassBO2Calc.GetAnaPond().AnaYokoBosaiCyosetu
+                Dim peak As Integer = records.FindIndex(Function(r) r.PondV = records.Max(Function(m) m.PondV))
+                Dim sheet = form.fpSpread1.Sheets(2)
+                Dim rows = Enumerable.Range(0, sheet.RowCount).Where(Function(r) IsNumeric(sheet.Cells(r, 1).Text)).ToList()
+                For Each r As Integer In rows
+                    Dim idx As Integer = records.FindIndex(Function(x) x.Time = CLng(sheet.Cells(r, 1).Text))
+                    Assert.True(records(idx).Time Mod interval = 0 Or Math.Abs(idx - peak) <= 5 Or idx = records.Count - 1)
+                Next
+                Dim peakRow As Integer = rows.Single(Function(r) CLng(sheet.Cells(r, 1).Text) = records(peak).Time)
+                Assert.Equal(Format(ClassBO2Calc.GetAnaPond().pVMax, "#0.000"), sheet.Cells(peakRow, 9).Text)
+                Assert.Contains("最大貯留量||||" & sheet.Cells(peakRow, 9).Text, SheetText(form, "計算根拠"))
+                Assert.Contains("洪水調節計算結果（雨量・水位・流量）グラフ", SheetText(form, "雨量・水位・流量"))
+                Assert.Contains("水位・面積・貯留量", SheetText(form, "水位・貯留量"))
+                counts.Add(rows.Count)
+            Finally
+                form.Close()
+            End Try
+        Next
+        Assert.True(counts(0) > counts(1))
     End Sub
 
     <Fact>
