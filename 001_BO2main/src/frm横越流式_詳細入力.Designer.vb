@@ -1977,7 +1977,7 @@ Partial Class frm横越流式_詳細入力
         Me.Label94.Name = "Label94"
         Me.Label94.Size = New System.Drawing.Size(654, 12)
         Me.Label94.TabIndex = 0
-        Me.Label94.Text = "※ 池の属性が「ハイドロファイル」の池で入力します。降雨から計算する池では計算したハイドログラフを表示します。"
+        Me.Label94.Text = "※ 池の属性が「ハイドロファイル」の池で入力します。降雨から計算する池では入力できません（流入量はハイドロファイル出力で確かめます）。"
         '
         'Label95
         '

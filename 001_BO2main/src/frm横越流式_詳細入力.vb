@@ -517,6 +517,7 @@ Partial Public Class frm横越流式_詳細入力
             Else
                 If .KozuiArrivalTime <= 0 Then missing.Add("洪水到達時間")
                 If .PondPlanShoriKuiki = 0 And (.ShoriKuiki_AllMenseki <= 0 Or .ShoriKuiki_AllExtKeisu <= 0) Then missing.Add("処理区域の面積と流出係数")
+                If .PondPlanZokusei = 1 And .ShoriKuiki_AllSinto <= 0 Then missing.Add("浸透能力")
                 If .RainHakei = 4 Then
                     If .RainFall.Count < 2 Or .StepTime <= 0 Then missing.Add("実績降雨")
                 Else
@@ -1458,7 +1459,7 @@ Partial Public Class frm横越流式_詳細入力
     End Sub
 
     Private Sub OnCopyFs4Click(sender As Object, e As EventArgs) Handles コピーToolStripMenuItemFs4.Click
-        表のコピー(Sheet4, 0)
+        表のコピー(Sheet4, 1)
     End Sub
 
     Private Sub OnPasteFs4Click(sender As Object, e As EventArgs) Handles 貼付けToolStripMenuItemFs4.Click

@@ -204,6 +204,36 @@ Public Class DetailInputTests
         Assert.Equal({0.0, 1.0}, Stored.HdgData.ToArray())
     End Sub
 
+    '表の選択セルを矢印キーで動かす（利用者がキーを押すのと同じ経路で LeaveCell が起きる）
+    Private Shared Sub PressKey(ByVal grid As FarPoint.Win.Spread.FpSpread, ByVal key As Keys)
+        GetType(FarPoint.Win.Spread.FpSpread).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New Message(), key})
+    End Sub
+
+    <Fact>
+    Public Sub 河道に入る流量の表はコピーして最後に貼付けると同じ流量がもう一度続く()
+        Dim p = NewPond(1)
+        p.HdgStepTime = 30
+        p.HdgData.AddRange({0.0, 2.0, 1.5, 0.5})
+        Using frm = Open()
+            frm.TabControl1.SelectedIndex = 3
+            frm.コピーToolStripMenuItemFs4.PerformClick()
+            Assert.Equal("0" & vbCrLf & "2" & vbCrLf & "1.5" & vbCrLf & "0.5" & vbCrLf, Clipboard.GetText())
+            ' 表の終わりの次の行（5 行目）に移って貼付ける
+            For i = 1 To 4
+                PressKey(frm.Fs4, Keys.Down)
+            Next
+            frm.貼付けToolStripMenuItemFs4.PerformClick()
+            For r = 0 To 3
+                Assert.Equal(frm.Sheet4.Cells(r, 1).Text, frm.Sheet4.Cells(r + 4, 1).Text)
+            Next
+            Assert.Equal("210", frm.Sheet4.Cells(7, 0).Text)
+            Assert.Equal("", frm.Sheet4.Cells(8, 1).Text)
+            frm.Button1.PerformClick()
+        End Using
+        Assert.Equal({0.0, 2.0, 1.5, 0.5, 0.0, 2.0, 1.5, 0.5}, Stored.HdgData.ToArray())
+        Assert.Equal(30, Stored.HdgStepTime)
+    End Sub
+
     <Fact>
     Public Sub 横越流堰のタブは堰の諸元と越流係数と水位流量関係を池に入れる()
         CompletePond()
@@ -471,5 +501,29 @@ Public Class DetailInputTests
         End Using
         Assert.Same(same, Stored)
         Assert.False(AppGlobals.JobDataChangeFlag)
+    End Sub
+
+    <Fact>
+    Public Sub 水路貯留型の池は浸透能力が0だと設定しても入力済にならない()
+        Dim p = CompletePond()
+        p.PondPlanZokusei = 1
+        p.ShoriKuiki_AllSinto = 0
+        Dim msg As String = ""
+        Using frm = Open()
+            Assert.Equal("0", frm.TextBox14.Text)
+            frm.C()
+            Assert.Equal(CInt(BO2Status.修正), frm.ra(1, msg))
+            Assert.Contains("浸透能力", msg)
+            frm.Button1.PerformClick()
+        End Using
+        Assert.Equal(BO2Status.修正, CType(AppGlobals.Bo2data.GetPondStatus(1), BO2Status))
+
+        ' 浸透能力を入れると入力済
+        Using frm = Open()
+            frm.TextBox14.Text = "36"
+            frm.Button1.PerformClick()
+        End Using
+        Assert.Equal(36.0, Stored.ShoriKuiki_AllSinto)
+        Assert.Equal(BO2Status.入力済, CType(AppGlobals.Bo2data.GetPondStatus(1), BO2Status))
     End Sub
 End Class
