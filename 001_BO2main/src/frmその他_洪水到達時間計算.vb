@@ -129,8 +129,8 @@ Public Class frmその他_洪水到達時間計算
             For Each r As Integer In 使用行(sh, 入力列数(i))
                 Dim v(入力列数(i) - 1) As Double
                 For c As Integer = 1 To 入力列数(i) - 1
-                    '高低差 H は 0 でもよい
-                    If msg = "" Then msg = 数値(sh.Cells(r, c).Text, 表の名前(i) & "の " & r & " 行目の " & 見出し(i)(c), v(c), Not (i = 2 AndAlso c = 2))
+                    '行は表の行見出しの番号（見出し行が 1）。高低差 H は 0 でもよい
+                    If msg = "" Then msg = 数値(sh.Cells(r, c).Text, 表の名前(i) & "の " & (r + 1) & " 行目の " & 見出し(i)(c), v(c), Not (i = 2 AndAlso c = 2))
                 Next
                 Dim k As New ClsBo2Data.ClsKozuiTotatuData.ClsKukan With {.Name = sh.Cells(r, 0).Text, .L = v(1)}
                 Select Case i

@@ -24,6 +24,7 @@ Public Class frmその他_洪水吐計算
 
         ComboBox1.SelectedIndex = 0
         ComboBox2.SelectedIndex = 0
+        Helpers.LoadOutputPageNo(Me)   '改ページ処理は初期設定の保存値
         PageNo.Checked = (AppGlobals.OutputPageNo = 1)
 
         ' 保存されている入力を表示し、計算し直して結果を表示
@@ -200,6 +201,7 @@ Public Class frmその他_洪水吐計算
         If Not StoreAndCalculate() Then Return
         ShowResult()
         AppGlobals.OutputPageNo = If(PageNo.Checked, 1, 0)   '改ページ処理（頁番号出力）
+        Helpers.SaveOutputPageNo()   '次の起動とほかの画面も同じ設定を読む
 
         Dim saved As Boolean = AppGlobals.PrnCalculationKozuiBakiFlag
         AppGlobals.PrnCalculationKozuiBakiFlag = Not _eturyuSekiMode

@@ -78,7 +78,8 @@ Public Class ArrivalTimeTests
     <Fact>
     Public Sub 数値でないセルと流入時間は断り案件を変えない()
         Using frm = OpenForm({"A", "300", "速い"})
-            Assert.Contains("流速V(m/s)", frm.計算())
+            '行は表の行見出しのとおり（見出しが 1 行目、最初の区間は 2 行目）
+            Assert.Contains("の 2 行目の 流速V(m/s)", frm.計算())
             Assert.False(AppGlobals.Bo2data.KozuiTotatuData.EffectiveData)
             Assert.Equal("", frm.TextBox20.Text)
 

@@ -99,6 +99,31 @@ Public Class SimpleMethodTests
     End Sub
 
     <Fact>
+    Public Sub 計算書の時間ごとの表は流入量と浸透量を容量の単位で書く()
+        ' CalKanbenMethod の Qi と Qs は流量に 60·t を掛けた t 分間の量
+        Dim header As String = Nothing
+        Try
+            Using frm = OpenForm()
+                TypeBasicInputs(frm)
+                frm.Button1.PerformClick()
+                ' 印刷画面が開いたら「貯留単独」の表の見出し（9 行目）を読んで閉じる
+                Answering(Sub() frm.Button4.PerformClick(),
+                          Function(f)
+                              Dim prn = TryCast(f, frm横越流式_結果印刷)
+                              If prn IsNot Nothing AndAlso header Is Nothing Then
+                                  Dim sheet = Enumerable.Range(0, prn.fpSpread1.Sheets.Count).Select(Function(i) prn.fpSpread1.Sheets(i)).First(Function(sh) sh.SheetName = "貯留単独")
+                                  header = String.Join("|", Enumerable.Range(1, 6).Select(Function(c) sheet.Cells(8, c).Text))
+                              End If
+                              Return ""
+                          End Function)
+            End Using
+        Finally
+            AppGlobals.PrnCalculationKanbenFlag = False
+        End Try
+        Assert.Equal("時間(分)|ri(mm/hr)|Qi(m3)|Qs(m3)|qo(m3/s)|V(m3)", header)
+    End Sub
+
+    <Fact>
     Public Sub 数値でないか空の許容放流量は入力の確認で断る()
         Using frm = OpenForm()
             TypeBasicInputs(frm)

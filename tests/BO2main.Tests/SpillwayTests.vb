@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports Microsoft.Win32
 Imports BochoApp
 Imports BO2main
 Imports BO2main.ClassBO2Data
@@ -29,6 +30,28 @@ Public Class SpillwayTests
         AppGlobals.PrnCalculationEturyuSekiFlag = weir
         Return New frmその他_洪水吐計算
     End Function
+
+    '初期設定のキー（ClsIniSettei と同じ）と改ページ処理の値の名前
+    Private Const IniSetteiKey As String = "JalveVan\SuperBOCHO2\IniSettei"
+    Private Const PageNoName As String = "OutputPageNo"
+
+    '保存されている改ページ処理の値（なければ Nothing）
+    Private Shared Function StoredPageNo() As Object
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(IniSetteiKey)
+            Return key.GetValue(PageNoName)
+        End Using
+    End Function
+
+    '改ページ処理の値を書く。Nothing なら値を消す（テストの前の状態に戻す）
+    Private Shared Sub StorePageNo(ByVal value As Object)
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(IniSetteiKey)
+            If value Is Nothing Then
+                key.DeleteValue(PageNoName, False)
+            Else
+                key.SetValue(PageNoName, value)
+            End If
+        End Using
+    End Sub
 
     '余裕高を満たす最初の行
     Private Shared Function Found() As ClassBO2Calc.ClsBo2AnaData.ClsAnaKozuiBakiData
@@ -125,15 +148,65 @@ Public Class SpillwayTests
                                     Next
                                     prn.Close()
                                 End Sub
-        Using frm = Input(NewForm())
-            closer.Start()
-            frm.Button2.PerformClick()
-            closer.Dispose()
-        End Using
+        ' 計算書出力は改ページ処理の設定を保存するので、元の値に戻す
+        Dim saved As Object = StoredPageNo()
+        Try
+            Using frm = Input(NewForm())
+                closer.Start()
+                frm.Button2.PerformClick()
+                closer.Dispose()
+            End Using
+        Finally
+            StorePageNo(saved)
+        End Try
         Assert.True(flagWhileOpen)
         Assert.Equal({"表紙", "矩形形状"}, sheets)
         Assert.Equal("2.00", adopted)
         Assert.False(AppGlobals.PrnCalculationKozuiBakiFlag)
+    End Sub
+
+    <Fact>
+    Public Sub 改ページ処理は初期設定に保存された値で開く()
+        Dim saved As Object = StoredPageNo()
+        Try
+            StorePageNo("0")
+            AppGlobals.OutputPageNo = 1   '別の画面が残した値
+            Using frm = NewForm()
+                frm.Show()
+                Assert.False(frm.PageNo.Checked)
+                Assert.Equal(0, AppGlobals.OutputPageNo)
+            End Using
+        Finally
+            StorePageNo(saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub 計算書出力は改ページ処理を保存し次の起動とほかの画面が読む()
+        Dim saved As Object = StoredPageNo()
+        Try
+            StorePageNo("1")
+            Using frm = Input(NewForm())
+                Assert.True(frm.PageNo.Checked)
+                frm.PageNo.Checked = False
+                ' 印刷画面は開いたら閉じる
+                Answering(Sub() frm.Button2.PerformClick(), Function(f) "")
+            End Using
+            Assert.Equal("0", StoredPageNo())
+            ' 次の起動（初期設定の読込み）でも 0
+            AppGlobals.OutputPageNo = 1
+            Dim ini As New ClsIniSettei
+            ini.GetIniDataFromReg()
+            Assert.Equal(0, AppGlobals.OutputPageNo)
+            ' 洪水吐の画面を開き直しても外れたまま
+            AppGlobals.OutputPageNo = 1
+            Using frm = NewForm()
+                frm.Show()
+                Assert.False(frm.PageNo.Checked)
+            End Using
+        Finally
+            StorePageNo(saved)
+        End Try
     End Sub
 
     <Fact>
