@@ -566,7 +566,7 @@ Namespace ClassBO2Data
     ''' 初期設定（レジストリ HKCU\JalveVan\SuperBOCHO2\IniSettei）
     ''' </summary>
     Public Class ClsIniSettei
-        Private Const IniSetteiKey As String = "JalveVan\SuperBOCHO2\IniSettei"
+        Friend Const IniSetteiKey As String = "JalveVan\SuperBOCHO2\IniSettei"
         '本間公式の補正（河床勾配 1/_HoseiI 以上で cos(_HoseiDeg - _HoseiAlf・log10(1/I)) を掛ける）
         Public _HoseiI As Double = 1000
         Public _HoseiDeg As Double = 48
@@ -611,7 +611,7 @@ Namespace ClassBO2Data
             key.Close()
         End Sub
 
-        '初期設定をレジストリへ書込む（GetIniDataFromReg と同じ値の名前。OutputPageNo は ________.vb と洪水吐の画面（frm_________.2.vb）も読み、洪水吐の画面は計算書出力で書く）
+        '初期設定をレジストリへ書込む（GetIniDataFromReg と同じ値の名前。OutputPageNo は ________.vb と洪水吐の画面も読み書きする）
         Public Sub SetIniDataToReg(ByVal keisu() As ClsBo2Data.ClsEturyuSekiParam, ByVal kasenKeisanFlag As Integer, ByVal circleFlag As Integer)
             Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(IniSetteiKey)
             Dim 書く = Sub(name As String, value As Object) key.SetValue(name, Convert.ToString(value, Globalization.CultureInfo.InvariantCulture))

@@ -56,12 +56,9 @@ Partial Public Class frmその他_洪水吐計算
         Friend Shared Sub BaseDispose(ByVal a As System.Object, ByVal b As Boolean)
             CType(a, frmその他_洪水吐計算).BaseDispose(b)
         End Sub
-        '初期設定と同じキー（ClsIniSettei が書き、________.vb も読む）
-        Friend Const IniSetteiKey As String = "JalveVan\SuperBOCHO2\IniSettei"
-
         '改ページ処理の設定（AppGlobals.OutputPageNo）を初期設定のキーへ書く。ClsIniSettei と同じく文字列で
         Friend Shared Sub SaveOutputPageNo()
-            Dim hk As System.Object = CreateKeyPath(GetCurrentUserRootKey(), IniSetteiKey)
+            Dim hk As System.Object = CreateKeyPath(GetCurrentUserRootKey(), ClassBO2Data.ClsIniSettei.IniSetteiKey)
             Try
                 SetRegistryValue(hk, "OutputPageNo", CStr(BochoApp.AppGlobals.OutputPageNo))
             Finally
@@ -73,7 +70,7 @@ Partial Public Class frmその他_洪水吐計算
             Dim hk As System.Object
             ' CreateSubKey opens the key or creates it if it is missing, so loading never fails
             ' for a first-time user and the missing value falls back to "1".
-            hk = CreateRegistrySubKey(GetCurrentUserKey(), IniSetteiKey)
+            hk = CreateRegistrySubKey(GetCurrentUserKey(), ClassBO2Data.ClsIniSettei.IniSetteiKey)
             ' Val reads only the leading number, so "3abc" gives 3 and text with no number gives
             ' 0. Math.Round rounds halves to even, so 2.5 gives 2. A value too large for Integer
             ' makes CInt throw.

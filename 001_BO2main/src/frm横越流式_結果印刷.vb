@@ -269,7 +269,6 @@ Partial Public Class frm横越流式_結果印刷
     'ピーク時刻までの時間ごとの計算値（降雨強度、t 分間の流入量と浸透量（容量）、浸透の流量、容量）
     Private Sub WriteKanbenSeries(ByVal peakTime As Long)
         Dim row As Integer = 8
-        ' Qi と Qs は CalKanbenMethod が流量に 60·t を掛けた t 分間の量（m3）
         Dim header() As String = {"時間(分)", "ri(mm/hr)", "Qi(m3)", "Qs(m3)", "qo(m3/s)", "V(m3)"}
         For col As Integer = 0 To header.Length - 1
             SetCellTextAt(row, col + 1, header(col), "C")
