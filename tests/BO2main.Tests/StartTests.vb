@@ -86,6 +86,7 @@ Public Class StartTests
             Assert.Equal("二回目の案件", AppGlobals.Bo2data.JobName)
             Assert.Equal(20, AppGlobals.Bo2data.prnIntervalTime)
         Finally
+            AppGlobals.JobDataChangeFlag = False   '失敗したときも閉じる前に尋ねさせない
             menu.Close()
             IO.File.Delete(path)
         End Try
