@@ -166,22 +166,6 @@ Public Class SpillwayTests
     End Sub
 
     <Fact>
-    Public Sub 改ページ処理は初期設定に保存された値で開く()
-        Dim saved As Object = StoredPageNo()
-        Try
-            StorePageNo("0")
-            AppGlobals.OutputPageNo = 1   '別の画面が残した値
-            Using frm = NewForm()
-                frm.Show()
-                Assert.False(frm.PageNo.Checked)
-                Assert.Equal(0, AppGlobals.OutputPageNo)
-            End Using
-        Finally
-            StorePageNo(saved)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub 計算書出力は改ページ処理を保存し次の起動とほかの画面が読む()
         Dim saved As Object = StoredPageNo()
         Try
@@ -198,11 +182,12 @@ Public Class SpillwayTests
             Dim ini As New ClsIniSettei
             ini.GetIniDataFromReg()
             Assert.Equal(0, AppGlobals.OutputPageNo)
-            ' 洪水吐の画面を開き直しても外れたまま
+            ' 洪水吐の画面を開き直しても、別の画面が残した値でなく保存された値で外れたまま
             AppGlobals.OutputPageNo = 1
             Using frm = NewForm()
                 frm.Show()
                 Assert.False(frm.PageNo.Checked)
+                Assert.Equal(0, AppGlobals.OutputPageNo)
             End Using
         Finally
             StorePageNo(saved)
