@@ -329,8 +329,8 @@ Partial Public Class frm横越流式_結果印刷
                 '次の段のため
                 rowY -= rowPitch
             Next
+            meta.DisposePicture()
         End If
-        meta.DisposePicture()
     End Sub
 
     ''' <summary>

@@ -41,8 +41,8 @@ Public Class ResultsTests
     End Function
 
     ' 池の窓が開くのと同じく、計算結果の出力の画面を開く（計算書出力間隔 interval 分）
-    Private Shared Function ShowReport(Optional ByVal interval As Integer = 30) As frm横越流式_結果印刷
-        AppGlobals.Bo2data = NewJob()
+    Private Shared Function ShowReport(Optional ByVal interval As Integer = 30, Optional ByVal job As ClsBo2Data = Nothing) As frm横越流式_結果印刷
+        AppGlobals.Bo2data = If(job, NewJob())
         AppGlobals.Bo2data.prnIntervalTime = interval
         AppGlobals.modCommon = New ClsIniSettei
         AppGlobals.Bo2solve = New ClassBO2Calc.ClsBo2AnaData
@@ -103,6 +103,29 @@ Public Class ResultsTests
             End Try
         Next
         Assert.True(counts(0) > counts(1))
+    End Sub
+
+    ' 段の二つ目の池：その池だけの図（DrawPondGraph）と、その池の計算根拠
+    <Fact>
+    Public Sub 段の二つ目の池の計算結果の出力はその池の結果と図を出す()
+        Dim job As ClsBo2Data = NewJob()
+        Dim second As ClsPondOneData = NewJob().PondData(0)
+        second.ShortName = "下流池"
+        second.HdgData.Clear()
+        second.HdgData.AddRange({0, 5, 10, 10, 5, 0})
+        job.PondData.Add(second)
+        job.PondDanNum(1) = 2
+        job.ActivePond_J = 2
+        Dim form = ShowReport(30, job)
+        Try
+            Dim basis As String = SheetText(form, "計算根拠")
+            Assert.Contains("下流池", basis)
+            Assert.Contains("最大貯留量||||" & Format(ClassBO2Calc.GetAnaPond().pVMax, "#0.000"), basis)
+            Dim graph = form.fpSpread1.Sheets.Cast(Of FarPoint.Win.Spread.SheetView)().Single(Function(s) s.SheetName = "雨量・水位・流量")
+            Assert.IsAssignableFrom(Of Drawing.Image)(graph.Cells(3, 2).Value)
+        Finally
+            form.Close()
+        End Try
     End Sub
 
     <Fact>
