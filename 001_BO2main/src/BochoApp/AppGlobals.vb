@@ -883,6 +883,9 @@ Module AppGlobals
             Do While StrRight(s, 1) = "0"
                 s = StrLeft(s, Len(s) - 1)
             Loop
+            If StrRight(s, 1) = "." Then
+                s = StrLeft(s, Len(s) - 1)
+            End If
             ret = s
         End If
         Return ret
