@@ -192,7 +192,7 @@ Partial Public Class ClassBO2Calc
                         Jyokei01 = 7.837 * slope + 0.82
                         Jyokei02 = 2.858 * slope - 0.283
 
-                        kaisu = p2 * RaisePower72(TYMP, 2.0) + Jyokei01 * tmax + Jyokei02
+                        kaisu = p2 * RaisePower72(TYMP, 2.0) + Jyokei01 * TYMP + Jyokei02
 
                     Case Is <= 10.0
                         Dim p21 As Double
