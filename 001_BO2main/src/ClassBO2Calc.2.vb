@@ -285,6 +285,7 @@ Partial Public Class ClassBO2Calc
             NewPondShape.WaterVolume = Volume1 + AddVolume
             NewPondShape.WaterMenseki = WaterMenseki1 + AddMenseki
             PondShape.Add(NewPondShape)
+            If PondShapeOrg(i).WaterLevel > ItMap2 Then Exit For
 
         Next
     End Sub
@@ -1194,7 +1195,7 @@ Partial Public Class ClassBO2Calc
 			For j = 0 To inpPond.RainFall.Count - 1
 				Dim wk As New ClsBo2AnaData.ClsAnaRainKyodo
 				wk.Time = i2Time
-				wk.Rt = 0.0#
+				wk.Rt = inpPond.RainFall(j)
 				AnaRainKyodo.Add(wk)
 
 				i2Time = i2Time + StepTime
