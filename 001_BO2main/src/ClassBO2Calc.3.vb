@@ -341,7 +341,7 @@ Partial Public Class ClassBO2Calc
                     Next
 
                     If DtH_U < 0 Then
-                        Exit Sub ' 1:1データが設定されていない場合
+                        Exit While ' 1:1データが設定されていない場合
                     End If
 
                     ' 終了水位
@@ -358,7 +358,7 @@ Partial Public Class ClassBO2Calc
                     Next
 
                     If DtH_S < 0 Then
-                        Exit Sub
+                        Exit While
                     End If
 
                     If DtH_S - DtH_U > 1 Then
@@ -640,8 +640,8 @@ Partial Public Class ClassBO2Calc
 
                     ' 今回の水位を対象水位とする
                     PondShapeTai(TeikeigenS).WaterInput = False
-                    PondShapeTai(TeikeigenS).WaterMenseki = 0
-                    PondShapeTai(TeikeigenS).WaterOneSide = 0
+                    PondShapeTai(TeikeigenS).WaterMenseki = PondShapeMod(TeikeigenS).WaterMenseki
+                    PondShapeTai(TeikeigenS).WaterOneSide = PondShapeMod(TeikeigenS).WaterOneSide
                     PondShapeTai(TeikeigenS).WaterVolume = 0
 
                 Else
