@@ -365,15 +365,15 @@ Partial Public Class ClassBO2Calc
                 Dim dt As Double = Y0 - b
                 Dim dm As Double = HoryuInputData.HoryuLevel - b
                 IaUD = CDbl(et(dt, dm, zDL))
-                ' The regime is chosen from the depth over the crest, but both formulas below use
-                ' the head Y0 - StorageVolume.
+                ' The regime is chosen from the depth over the crest, and the formulas below use
+                ' the head over the crest or over the opening centre.
                 If dt <= dm Then
                     d = 0.0#
                 ElseIf dt <= dm + zDL Then
-                    d = 0.6 * Math.Sqrt(Gravity) * zB2 * zdd0 ^ 1.5
+                    d = 0.6 * Math.Sqrt(Gravity) * zB2 * (dt - dm) ^ 1.5
                     IaUD = 0.6
                 ElseIf dt >= dm + zDL Then
-                    d = IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
+                    d = IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * (dt - dm - 0.5 * zDL))
                 End If
         End Select
 
@@ -416,7 +416,7 @@ Partial Public Class ClassBO2Calc
             ' t is the depth of the strip's midpoint below the water surface, and it sets the
             ' velocity sqrt(2gt).
             t = dh * wN + dh / 2.0#
-            y = H - t
+            y = H - t + dh / 2.0#
             dy0 = y - dh
             If 0.0# <= y And y <= b Then
                 eG0 = y
