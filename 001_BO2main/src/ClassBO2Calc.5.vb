@@ -263,7 +263,7 @@ Partial Public Class ClassBO2Calc
 
                                 Next
 
-                                If tmaxQp >= TargetMinuteMax Or tmaxQsTime >= TargetMinuteMax Then
+                                If i >= TargetMinuteMax Then
                                     MaybeContinueTime = -1
                                 Else
                                     ' The stop time used here is i, the step after both peaks, not
