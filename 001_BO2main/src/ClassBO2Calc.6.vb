@@ -182,7 +182,7 @@ Partial Public Class ClassBO2Calc
                 Case Is <= 0
                 Case Is <= dhLow
                     'まだ伊留場の開始水位に達していない
-                    dt1 = IntegrateFlow(pondLevel, dhoryuBL, dhoryuC3)
+                    dt1 = IntegrateFlow(dc1l, dhoryuBL, dhoryuC3)
                 Case Is >= dhHigh    '流入条件１（ハイドログラフの開始条件）
                     ' Full orifice with the head taken to the opening centre, dc1l - HoryuBL / 2.
                     ' Gravity is the shared field here, not the literal 19.6 used by the strip
@@ -193,7 +193,7 @@ Partial Public Class ClassBO2Calc
                     dt2 = IntegrateFlow(dhLow, dhoryuBL, dhoryuC3)
                     ' Linear blend from dt2 toward the full-orifice flow at dhHigh. The band width
                     ' dhHigh - dhLow is 0.8 × HoryuBL.
-                    dt1 = CType((dhoryuC1 * drr * Math.Sqrt(2 * Gravity * (dhHigh - 0.5 * dhoryuBL)) - dt2) / (dhHigh - dhLow) * (pondLevel - dhLow) + dt2, Double)
+                    dt1 = CType((dhoryuC1 * drr * Math.Sqrt(2 * Gravity * (dhHigh - 0.5 * dhoryuBL)) - dt2) / (dhHigh - dhLow) * (dc1l - dhLow) + dt2, Double)
             End Select
         ElseIf (horyuData.HoryuLevel < outerLevel) And (outerLevel <= horyuData.HoryuLevel + dhoryuBL) Then
             Select Case dc1l
@@ -1145,9 +1145,11 @@ Partial Public Class ClassBO2Calc
             Case 3  '貯留排水型（地下河川、地下式トンネル）
                 SummarizeDwOutflow(AnaPond, Json)
         End Select
-        ' This runs after the summary, so TimeOfFinalPond always ends equal to TimeOfVmMax. It
-        ' replaces whatever value the summary stored there.
-        Json.TimeOfFinalPond = Json.TimeOfVmMax
+        ' This runs after the summary, so except for type 2 TimeOfFinalPond ends equal to
+        ' TimeOfVmMax. For those types it replaces whatever value the summary stored there.
+        If inpPond.PondPlanZokusei <> 2 Then
+            Json.TimeOfFinalPond = Json.TimeOfVmMax
+        End If
         AnaOutflowControl.Add(Json)
     End Sub
 
