@@ -266,7 +266,7 @@ Partial Public Class ClassBO2Calc
                             newPoint.WaterVolume = upperVolume + (upperArea + upperArea) * (newPoint.WaterLevel - upperLevel) / 2.0#
                             newPoint.WaterOneSide = SquareRoot01(upperArea)
                         Case 1
-                            newPoint.WaterVolume = upperVolume + (upperVolume - lowerVolume) / (upperLevel - lowerLevel)
+                            newPoint.WaterVolume = upperVolume + (upperVolume - lowerVolume) / (upperLevel - lowerLevel) * (newPoint.WaterLevel - upperLevel)
                             newPoint.WaterMenseki = SquareRoot02(newPoint.WaterVolume - upperVolume)
                             newPoint.WaterOneSide = SquareRoot03(newPoint.WaterMenseki)
                         Case Else
