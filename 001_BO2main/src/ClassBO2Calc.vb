@@ -196,7 +196,7 @@ Partial Public Class ClassBO2Calc
                     q = (c4) * Hp2 * Math.Sqrt(2 * Gravity * Hp2)
                 End If
             ElseIf Hp1 / Hp2 <= H2H1B Then
-                c4 = c2 + c3 * Hp2 / B1
+                If B1 > 0 Then c4 = c2 + c3 * Hp2 / B1 Else c4 = 0
                 Dim AuC As Double
                 Dim BuC As Double
                 AuC = -c4 * au
@@ -635,6 +635,8 @@ Partial Public Class ClassBO2Calc
                     Dim N0 As Integer = inpPond.SintouData(n).SintouNum()
                     Dim Vsi0 As Double = inpPond.SintouData(n).SintouVoidRatio
                     p0_dw = Vi - Zi
+                    Ai = d0 * d0
+                    Aj = Ai
                     VAV = d0 * d0 * Zi * N0 * Vsi0 / 100
                 Case 6
                     Dim ai0 As Double = inpPond.SintouData(n).SintouWidth()
@@ -706,6 +708,7 @@ Partial Public Class ClassBO2Calc
                     ' -1 and no facility volume is added.
                     If i <> PondShape.Count - 1 Then
                         If i < 0 Then
+                            wrkShint1.WaterMenseki = 0
                             PondShape.Insert(0, wrkShint1)
                             i22 = 0
                         ElseIf WL_i = S Then
@@ -880,6 +883,7 @@ Partial Public Class ClassBO2Calc
             End If
         Else
             Dim fff As Boolean = FindRainHakeiSegment(index, WaterVolume - 1, PondShape, wrkUpVolume_up)
+            If Not fff Then index = 0
             ' The second lookup starts from the segment found by the first.
             Dim bbb As Boolean = FindRainHakeiSegment(index, WaterVolume, PondShape, wrkUpVolume_dw)
             If fff = False Then wrkUpVolume_up = 0
@@ -903,6 +907,7 @@ Partial Public Class ClassBO2Calc
             End If
         Else
             Dim fff As Boolean = InterpolateOneStepQo(index, WaterVolume - 1, OneStepAna, wrkUpVolume_up)
+            If Not fff Then index = 0
             Dim bbb As Boolean = InterpolateOneStepQo(index, WaterVolume, OneStepAna, wrkUpVolume_dw)
             If fff = False Then wrkUpVolume_up = 0
             If bbb = False Then wrkUpVolume_dw = 0

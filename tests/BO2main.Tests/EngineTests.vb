@@ -190,4 +190,19 @@ Public Class EngineTests
         ClassBO2Calc.CalSuperBocho2(pond, ana)
         Assert.Equal(ana.AnaRiverShape.Count - ana.AnaRiverStartPos, ana.AnaYokoBosaiHmax.Count)
     End Sub
+
+    ' 池の表（水位・面積・貯留量）：池底より下から始まる浸透施設（種類5、径 0.5m）の平面積 0.25m2 は
+    ' 施設の底から天端までの行に一度だけ加わる
+    <Fact>
+    Public Sub 浸透施設の平面積は池の表の施設の高さに一度だけ加わる()
+        Dim pond As New ClsPondOneData With {.SintouDataNum = 1}
+        pond.PondShapeTaisa.Add(New PondShapePoint With {.WaterLevel = 9, .WaterMenseki = 1000, .WaterVolume = 0})
+        pond.PondShapeTaisa.Add(New PondShapePoint With {.WaterLevel = 13, .WaterMenseki = 1200, .WaterVolume = 4400})
+        pond.SintouData.Add(New ClsSintouInputData With {.SintouNo = 5, .SintouTopLevel = 10, .SintouDepth = 2, .SintouWidth = 0.5, .SintouNum = 4, .SintouVoidRatio = 40})
+        SetJob(pond)
+        Dim shape As New List(Of PondShapePoint)
+        ClassBO2Calc.CalPondShape(pond, shape)
+        Assert.Equal({8.0, 9.0}, {shape(0).WaterLevel, shape(1).WaterLevel})
+        Assert.Equal({0.25, 1000.25}, {shape(0).WaterMenseki, shape(1).WaterMenseki})
+    End Sub
 End Class
