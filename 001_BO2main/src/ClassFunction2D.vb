@@ -100,9 +100,9 @@ Public Class ClassFunction2D
                 rad = Math.Atan(d1 / d0)
             End If
             ' Atan covers only half a turn, so a negative cosine shifts the result by π.
-            If d1 <= 0 And d0 < 0 Then
+            If d1 <= 0 And d0 < -0.0001 Then
                 rad = rad + 3.141592654
-            ElseIf d1 >= 0 And d0 < 0 Then
+            ElseIf d1 >= 0 And d0 < -0.0001 Then
                 rad = rad + 3.141592654
             End If
             Return rad
