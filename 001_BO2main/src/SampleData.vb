@@ -45,6 +45,8 @@ Public Class SampleData
                         If Common.GetMe().CopyFolder(source, backupOrginDirectory) Then
                             createFlag = True
                         End If
+                    Else
+                        res = True
                     End If
                 End If
             Else
@@ -59,6 +61,7 @@ Public Class SampleData
             ' retried on the next run.
             If Common.GetMe().CopyFolder(Common.GetMe.GetSampleDataDirectoryOrigin, Common.GetMe.GetAppDirectory) Then
                 WriteXml(fileRootPath)
+                res = True
             End If
         End If
 
