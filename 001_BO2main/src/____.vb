@@ -232,9 +232,12 @@ Partial Public Class frm横越流式
                 AppGlobals.Bo2data.JobName = Me.TextBox1.Text
                 AppGlobals.Bo2data.CompanyName = Me.TextBox2.Text
 
-                ' CDbl throws on empty or non-numeric text, and the save below is then not
-                ' reached.
-                AppGlobals.Bo2data.prnIntervalTime = CDbl(Me.TextBox3.Text)
+                ' Empty or non-numeric text keeps the current print interval, and the save
+                ' below is still reached.
+                Dim printInterval As Double
+                If Double.TryParse(Me.TextBox3.Text, printInterval) Then
+                    AppGlobals.Bo2data.prnIntervalTime = printInterval
+                End If
                 AppGlobals.SaveBo2Data(True)
                 _dataModified = False
                 AppGlobals.JobDataChangeFlag = False
