@@ -251,7 +251,7 @@ Partial Public Class classGraMod
 			phXa = Min(phX1, phX2)
 			phYa = Min(phY1, phY2)
 
-			_Graph.DrawRectangle(_Pen, phXa, phY2, phWidth, PhHeight)
+			_Graph.DrawRectangle(_Pen, phXa, phYa, phWidth, PhHeight)
 
 		End Sub
 
@@ -446,9 +446,10 @@ Partial Public Class classGraMod
 
 
 		Public Function strSize(ByVal s As String, ByVal fnt As Font) As System.Drawing.Size
-			Dim gr As Graphics = Graphics.FromImage(New Bitmap(1000, 1000))
-			TextRenderer.DrawText(gr, s, fnt, New Point(0, 0), Color.Black)
-			strSize = TextRenderer.MeasureText(gr, s, fnt)
+			Using bmp As New Bitmap(1000, 1000), gr As Graphics = Graphics.FromImage(bmp)
+				TextRenderer.DrawText(gr, s, fnt, New Point(0, 0), Color.Black)
+				strSize = TextRenderer.MeasureText(gr, s, fnt)
+			End Using
 		End Function
 
 	End Class
@@ -547,6 +548,7 @@ Partial Public Class classGraMod
 			Dim hDC As IntPtr = graMeta.GetHdc()
 			Dim tmpMeta As New Imaging.Metafile(BochoApp.AppGlobals.MetaFileName, hDC, Imaging.EmfType.EmfOnly)
 			graMeta.ReleaseHdc(hDC)
+			graMeta.Dispose()
 
 			_Bmp = tmpCanvas
             _Meta = tmpMeta
@@ -690,7 +692,7 @@ Partial Public Class classGraMod
 			phXa = Min(phX1, phX2)
 			phYa = Min(phY1, phY2)
 
-			_Graph.DrawRectangle(_Pen, phXa, phY2, phWidth, PhHeight)
+			_Graph.DrawRectangle(_Pen, phXa, phYa, phWidth, PhHeight)
 
 		End Sub
 
@@ -881,9 +883,10 @@ Partial Public Class classGraMod
 			' When no font is passed, the instance font is used, including its FontScale
 			' enlargement.
 			If IsNothing(fnt) Then fnt = Me._Font
-			Dim gr As Graphics = Graphics.FromImage(New Bitmap(1000, 1000))
-            TextRenderer.DrawText(gr, s, fnt, New Point(0, 0), Color.Black)
-            strSize = TextRenderer.MeasureText(gr, s, fnt)
+			Using bmp As New Bitmap(1000, 1000), gr As Graphics = Graphics.FromImage(bmp)
+                TextRenderer.DrawText(gr, s, fnt, New Point(0, 0), Color.Black)
+                strSize = TextRenderer.MeasureText(gr, s, fnt)
+			End Using
 		End Function
 
 	End Class
