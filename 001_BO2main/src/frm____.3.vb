@@ -86,17 +86,17 @@ Partial Public Class frm横越流式
                 ssc = startDates(index1, index2)
                 wssc = startTimes(index1, index2)
             Else
-                ' Each unit carries at most once per row, so the roll-over holds only while
-                ' intervalMinutes is at most 60.
+                ' Minutes and hours carry as often as needed; days, months and years carry at
+                ' most once per row.
                 minuteValue = minuteValue + intervalMinutes
-                If (minuteValue >= 60) Then
+                While (minuteValue >= 60)
                     minuteValue = minuteValue - 60
                     hourValue = hourValue + 1
-                End If
-                If (hourValue >= 24) Then
+                End While
+                While (hourValue >= 24)
                     hourValue = hourValue - 24
                     dayValue = dayValue + 1
-                End If
+                End While
                 ' February's length comes from the start year for every row, even after the year
                 ' rolls over.
                 If (dayValue > monthdays(monthValue)) Then
