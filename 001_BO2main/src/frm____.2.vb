@@ -156,7 +156,7 @@ Partial Public Class frm横越流式
         With Bo2data
             .JobName = TextBox1.Text
             .CompanyName = TextBox2.Text
-            .prnIntervalTime = CInt(TextBox3.Text)
+            If IsNumeric(TextBox3.Text) Then .prnIntervalTime = CInt(TextBox3.Text)
 
             'データ保存
             Call SaveBo2Data(False)
@@ -175,7 +175,7 @@ Partial Public Class frm横越流式
                 '修正データの上書き保存を行う
                 Bo2data.JobName = TextBox1.Text
                 Bo2data.CompanyName = TextBox2.Text
-                Bo2data.prnIntervalTime = CInt(TextBox3.Text)
+                If IsNumeric(TextBox3.Text) Then Bo2data.prnIntervalTime = CInt(TextBox3.Text)
 
                 'データ保存
                 Call SaveBo2Data(True)

@@ -92,23 +92,27 @@ Public Class PondWindowTests
         End Using
     End Sub
 
+    ' 戻るボタンでも窓を閉じても、保存すると物件と池がファイルに残る（計算書出力間隔の欄が空なら間隔はそのまま）
     <Fact>
     Public Sub 戻るで保存すると物件と池がファイルに残る()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".BO2")
-        Dim frm = OpenWindow()
-        SetAttribute(frm, 1, "保存池")
-        AppGlobals.GetHistoryPathNameToReg()
-        AppGlobals.Bo2data.DataFilePath = path
-        AppGlobals.Bo2data.DataFileName = IO.Path.GetFileName(path)
-        Try
-            Answering(Sub() frm.Button2.PerformClick(), Function(f) If(AllText(f).Contains("保存しますか"), "Yes", "OK"))
-            Assert.Equal(0, AppGlobals.LoadBo2data(True, path))
-            Assert.Equal("試験案件", AppGlobals.Bo2data.JobName)
-            Assert.Equal(30, AppGlobals.Bo2data.prnIntervalTime)
-            Assert.Equal("保存池", AppGlobals.Bo2data.GetPondShortName(1))
-        Finally
-            IO.File.Delete(path)
-        End Try
+        For Each closing As Action(Of frm横越流式) In {Sub(f As frm横越流式) f.Button2.PerformClick(), Sub(f As frm横越流式) f.Close()}
+            Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".BO2")
+            Dim frm = OpenWindow()
+            SetAttribute(frm, 1, "保存池")
+            AppGlobals.GetHistoryPathNameToReg()
+            AppGlobals.Bo2data.DataFilePath = path
+            AppGlobals.Bo2data.DataFileName = IO.Path.GetFileName(path)
+            frm.TextBox3.Text = ""
+            Try
+                Answering(Sub() closing(frm), Function(f) If(AllText(f).Contains("保存しますか"), "Yes", "OK"))
+                Assert.Equal(0, AppGlobals.LoadBo2data(True, path))
+                Assert.Equal("試験案件", AppGlobals.Bo2data.JobName)
+                Assert.Equal(30, AppGlobals.Bo2data.prnIntervalTime)
+                Assert.Equal("保存池", AppGlobals.Bo2data.GetPondShortName(1))
+            Finally
+                IO.File.Delete(path)
+            End Try
+        Next
     End Sub
 
     <Fact>
