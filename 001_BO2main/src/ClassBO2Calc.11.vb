@@ -921,7 +921,7 @@ Partial Public Class ClassBO2Calc
 
         Friend Shared Function FindKasenData(kind As Integer, index As Integer) As Object
             Dim i As Integer
-            ' -1 until a match, as in FindOutflowControl (it was left at 0, so every lookup matched).
+            ' -1 until a match, as in FindOutflowControl.
             Dim found As Integer = -1
             Dim guidValue As Guid = BochoApp.AppGlobals.Bo2data.GetGuidValue(index)
             Dim pond As New ClsBo2AnaData.ClsAnaPondOne()

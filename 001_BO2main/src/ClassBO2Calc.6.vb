@@ -1085,8 +1085,8 @@ Partial Public Class ClassBO2Calc
 
     ''' <summary>
     ''' Only QoutMax and TimeOfQoutMax are written, and every other field keeps what the caller set.
-    ''' The Time of the peak QoutDw goes to TimeOfQoutMax (it was stored in the flow field
-    ''' QoutOfTime). Records are sampled by the same Time mod 10 rule as the pond summaries.
+    ''' The Time of the peak QoutDw goes to TimeOfQoutMax. Records are sampled by the same Time mod
+    ''' 10 rule as the pond summaries.
     ''' </summary>
     Private Shared Sub SummarizeDwOutflow(ByRef anaPond As ClsAnaPondOne, ByRef evaluation As ClsOutflowControlEvaluation)
         Dim dwdMax As Double = 0.0#

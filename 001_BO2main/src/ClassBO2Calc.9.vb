@@ -357,7 +357,7 @@ Partial Public Class ClassBO2Calc
                     Dim zero As Double = 0.0#
                     firstRecord.QoutSintou.Add(zero)
                 Next
-                ' One zero per outlet, as in the later records (it added OrificeCount + 1).
+                ' One zero per outlet, as in the later records.
                 For idx = 0 To ClassBO2Calc.OrificeCount - 1
                     Dim zero As Double = 0.0#
                     firstRecord.QoutOrifice.Add(zero)

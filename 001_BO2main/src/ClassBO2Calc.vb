@@ -237,8 +237,7 @@ Partial Public Class ClassBO2Calc
             Dim QoSin As Double = Qo_sin(ii)
             OrificeInOutCyosetu.QoutSintou.Add(QoSin)
         Next ii
-        ' One value per outlet, like QoCOrifice (the loop ran to OrificeCount, adding an extra zero
-        ' and reading past the six-entry arrays for a pond with six outlets).
+        ' One value per outlet, like QoCOrifice.
         For jj = 0 To OrificeCount - 1
             Dim QoOrifice As Double = Qo_orifice(jj)
             OrificeInOutCyosetu.QoutOrifice.Add(QoOrifice)
@@ -410,8 +409,7 @@ Partial Public Class ClassBO2Calc
                         ' iRain is ByRef and left at the last matched segment, so the search
                         ' resumes there. AnaRainHakei must be in ascending time order.
                         ' Qskk is in 0.1-minute units and AnaRainHakei.Time in minutes, so the
-                        ' lookup takes Qskk \ 10 (it was given Qskk and missed the segment
-                        ' InterpolateRainUryo needs, leaving only the time-0 record).
+                        ' lookup takes Qskk \ 10.
                         FindRainHakeiSegment(iRain, Qskk \ 10, AnaPond, Qirk)
                         If Not InterpolateRainUryo(iRain, Qskk, AnaPond, RuSurface) Then Exit Do
 
@@ -442,7 +440,7 @@ Partial Public Class ClassBO2Calc
 
                         pSintol.No = ik
                         ' Stored in minutes, as RunPondAnalysis reads it for HdgStepTime and
-                        ' HdgContinueTime (it was stored in 0.1-minute units).
+                        ' HdgContinueTime.
                         pSintol.Time = Qskk \ 10
                         pSintol.QiIn = Qirk
                         pSintol.QiUp = Qisk_Up
@@ -475,8 +473,7 @@ Partial Public Class ClassBO2Calc
                         AnaPond.AnaSintoRyuiki.Add(pSintol)
                         Qskk = Qskk + tsk
                     Else
-                        ' Looked up and stored in minutes, as in model 0 (it used Qskk, 10 times the
-                        ' time, and kept only the record at time 0 and one at 10 × t2ts).
+                        ' Looked up and stored in minutes, as in model 0.
                         If Not FindRainHakeiSegment(iRain, Qskk \ 10, AnaPond, Qirk) Then Exit Do
                         Qisk_Up = 0.0
                         Qisk = Qirk + Qisk_Up
@@ -512,8 +509,7 @@ Partial Public Class ClassBO2Calc
                 KugekiLong = inpPond.ShoriKuiki_AllSuitou
                 KekiAllLong = KugekiSinto / KugekiLong
                 Dim SintoHeight As Double = inpPond.ShoriKuiki_AllSinto / 3600 / KugekiLong
-                ' One minute, as the rain lookup and RunPondAnalysis read the times (it was 1, so
-                ' each minute of rain was stored and drained as 6 seconds).
+                ' One minute, as the rain lookup and RunPondAnalysis read the times.
                 tsk = 10
                 ik = 1
                 Do While True

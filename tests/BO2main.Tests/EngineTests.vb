@@ -116,7 +116,7 @@ Public Class EngineTests
         Assert.Equal(1.0 + 2 * b1.H, b1.B2, 9)
     End Sub
 
-    ' 不具合1：浸透流域の降雨ハイドロ検索で時間の単位（分と 0.1 分）が合わず、モデル0・1は時刻0の行しか残らず、
+    ' 浸透流域の降雨ハイドロ検索で時間の単位（分と 0.1 分）が合わず、モデル0・1は時刻0の行しか残らず、
     ' モデル2は１分毎の流入を 6 秒分として貯めていた
     Private Shared Function SintoRyuiki(ByVal model As Integer) As ClsAnaPondOne
         Dim pond As New ClsPondOneData With {.PondStatus = 5, .PondZokusei = 0, .PondPlanZokusei = 1, .permeableModel = model,
@@ -148,7 +148,7 @@ Public Class EngineTests
         Assert.Equal(100.0, ana.AnaSintoRyuiki.Sum(Function(r) (r.Qi - r.Qo) * 60), 6)
     End Sub
 
-    ' 不具合2：河川データの検索で found を初期化せず、どの池の Guid でも保存データを返していた
+    ' 河川データの検索で found を初期化せず、どの池の Guid でも保存データを返していた
     <Fact>
     Public Sub 河川データは同じGuidの池にだけ返る()
         SetJob(New ClsPondOneData)
@@ -160,7 +160,7 @@ Public Class EngineTests
         Assert.Equal(AppGlobals.Bo2data.GetGuidValue(1), kasen.GuidValue)
     End Sub
 
-    ' 不具合3：貯留排水型の集計で最大流出時刻を流量の欄 QoutOfTime に入れていた
+    ' 貯留排水型の集計で最大流出時刻を流量の欄 QoutOfTime に入れていた
     <Fact>
     Public Sub 貯留排水型の最大流出時刻は時刻の欄に入る()
         Dim pond As New ClsPondOneData With {.PondPlanZokusei = 3}
@@ -175,14 +175,14 @@ Public Class EngineTests
         Assert.Equal(0.0, list(0).QoutOfTime)
     End Sub
 
-    ' 不具合4：放流施設の流量リストが施設数より１つ多く、施設６つの池は配列の外を読んだ
+    ' 放流施設の流量リストが施設数より１つ多く、施設６つの池は配列の外を読んだ
     <Fact>
     Public Sub 放流施設6つの池も計算でき流量は施設の数だけ記録される()
         Dim ana As ClsAnaPondOne = RunPond(NewPond(6))
         Assert.All(ana.AnaYokoBosaiCyosetu, Sub(r) Assert.Equal({6, 6}, {r.QoutOrifice.Count, r.QoutOrificeC1.Count}))
     End Sub
 
-    ' 不具合5：断面毎の最高水位を再計算の前に消さず、二度目の計算で二重になった
+    ' 断面毎の最高水位を再計算の前に消さず、二度目の計算で二重になった
     <Fact>
     Public Sub 再計算しても断面毎の最高水位は断面の数だけ()
         Dim pond As ClsPondOneData = NewPond()
