@@ -12,10 +12,10 @@ Partial Public Class ClassBO2Calc
             Dim ansSaveCount As Integer
             Dim amax As Double
 
-            Dim 枝幅 As Double
-            Dim 平均流速 As Double
             Dim 全流水断面積 As Double
             Dim 全潤辺 As Double
+            Dim 径深 As Double
+            Dim 水面幅 As Double
 
             Dim amin As Double
             Dim daa As Double
@@ -42,15 +42,15 @@ Partial Public Class ClassBO2Calc
 
                     'カスタム断面の横断面特性計算
                     DirectCast(riverShape, ClassBO2Data.ClsBo2Data.ClsRiverShapeData).calRiverTokuseiNomal(kari1,
-                     枝幅, 平均流速, 全流水断面積, 全潤辺)
+                     全流水断面積, 全潤辺, 径深, 水面幅)
 
-                    If 枝幅 > 0 Then
-                        ' This is the specific energy h + Q^2/(2g*枝幅^2), evaluated with 枝幅 as
-                        ' returned for this level.
-                        energies(count) = (flow ^ 2) / (2 * Gravity * (枝幅 ^ 2)) + kari1
+                    If 全流水断面積 > 0 Then
+                        ' This is the specific energy h + Q^2/(2g*全流水断面積^2), evaluated with
+                        ' 全流水断面積 as returned for this level.
+                        energies(count) = (flow ^ 2) / (2 * Gravity * (全流水断面積 ^ 2)) + kari1
                     Else
-                        ' A huge energy makes a level with no positive 枝幅 lose every comparison,
-                        ' unless all samples in the pass have none.
+                        ' A huge energy makes a level with no positive 全流水断面積 lose every
+                        ' comparison, unless all samples in the pass have none.
                         energies(count) = 10000000000.0
 
                     End If

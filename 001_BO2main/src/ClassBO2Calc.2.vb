@@ -498,7 +498,7 @@ Partial Public Class ClassBO2Calc
                                      ByVal AnaRainKyodo As List(Of ClsBo2AnaData.ClsAnaRainKyodo))
         '流下時間
         Dim Tk As Long = CLng(inpPond.KozuiArrivalTime)
-        '降雨継続時間(s)
+        '降雨継続時間(分)
         Dim Tc As Long = inpPond.RainContinueTime * 60
         '式
         Dim SANo As Integer = inpPond.SikiNum
@@ -867,7 +867,7 @@ Partial Public Class ClassBO2Calc
                                      ByVal AnaRainKyodo As List(Of ClsBo2AnaData.ClsAnaRainKyodo))
         '流下時間
         Dim Tk As Long = CLng(inpKanben.KozuiArrivalTime)
-        '降雨継続時間(s)
+        '降雨継続時間(分)
         Dim Tc As Long = inpKanben.RainContinueTime * 60
         '式
         Dim SikiNo As Integer = inpKanben.SikiNo
@@ -1010,7 +1010,7 @@ Partial Public Class ClassBO2Calc
 
         StepTime = inpPond.StepTime
 
-        ChkTime = inpPond.RainContinueTime * 60 '単位（分）→(s)に
+        ChkTime = inpPond.RainContinueTime * 60 '単位（時）→(分)に
 
         '雨量補正率を読み込む
         KyotekiRatio = inpPond.RainFallMagnificationRatio

@@ -482,9 +482,9 @@ Partial Public Class ClassBO2Calc
     End Function
 
     '二次貯留管貯留量の計算
-    Private Shared Function CalcCylinderVolume(ByVal D As Double, ByVal L As Double) As Double
-        ' Example: D = 0.5 and L = 10 give π × 0.25 × 10, about 7.85.
-        CalcCylinderVolume = Math.PI * D ^ 2 * L
+    Private Shared Function CalcCylinderVolume(ByVal R As Double, ByVal L As Double) As Double
+        ' Example: R = 0.5 and L = 10 give π × 0.25 × 10, about 7.85.
+        CalcCylinderVolume = Math.PI * R ^ 2 * L
     End Function
 #End Region
 

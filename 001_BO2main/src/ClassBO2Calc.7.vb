@@ -202,11 +202,11 @@ Partial Public Class ClassBO2Calc
                     FlowRatesData = New ClassBO2Data.ClsBo2Data.ClsFlowRatesData
                     wlevel = RiverShape.KasenHeight + i
                     Dim wlevel_dai As Double = wlevel - RiverShape.KasenHeight
-                    Dim B, P, Area, Areae As Double
-                    B = 0 : P = 0 : Area = 0 : Areae = 0
-                    RiverShape.calRiverTokusei(wlevel_dai, B, P, Area, Areae)
+                    Dim A, P, R, B As Double
+                    A = 0 : P = 0 : R = 0 : B = 0
+                    RiverShape.calRiverTokusei(wlevel_dai, A, P, R, B)
 
-                    If RiverShape.KasenKobai <> 0 Then Q = B * Math.Pow(Area, 2 / 3) * Math.Pow(1.0 / RiverShape.KasenKobai, 0.5) / RiverShape.SodoKeisu
+                    If RiverShape.KasenKobai <> 0 Then Q = A * Math.Pow(R, 2 / 3) * Math.Pow(1.0 / RiverShape.KasenKobai, 0.5) / RiverShape.SodoKeisu
                     FlowRatesData.WaterLevel = wlevel
                     FlowRatesData.FlowRate = Q
 
@@ -258,14 +258,14 @@ Partial Public Class ClassBO2Calc
 
                     WaterLevel = flevel + (i - 1) * kh
                     Dim wlevel_dai As Double = WaterLevel - flevel
-                    Dim B, P, Area, Areae As Double
-                    B = 0 : P = 0 : Area = 0 : Areae = 0
-                    RiverShape.calRiverTokuseiNomal(wlevel_dai, B, P, Area, Areae)
+                    Dim A, P, R, B As Double
+                    A = 0 : P = 0 : R = 0 : B = 0
+                    RiverShape.calRiverTokuseiNomal(wlevel_dai, A, P, R, B)
 
                     Q = 0
                     ' A zero KasenKobai is skipped to avoid dividing by zero, and that row's flow
                     ' stays 0.
-                    If RiverShape.KasenKobai <> 0 Then Q = B * Math.Pow(Area, 2 / 3) * Math.Pow(1.0 / RiverShape.KasenKobai, 0.5) / RiverShape.SodoKeisu
+                    If RiverShape.KasenKobai <> 0 Then Q = A * Math.Pow(R, 2 / 3) * Math.Pow(1.0 / RiverShape.KasenKobai, 0.5) / RiverShape.SodoKeisu
                     FlowRatesData.WaterLevel = WaterLevel
                     FlowRatesData.FlowRate = Q
 
