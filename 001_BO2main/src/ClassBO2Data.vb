@@ -611,7 +611,7 @@ Namespace ClassBO2Data
             key.Close()
         End Sub
 
-        '初期設定をレジストリへ書込む（GetIniDataFromReg と同じ値の名前。OutputPageNo は ________.vb と洪水吐の画面も読み書きする）
+        '初期設定をレジストリへ書込む（GetIniDataFromReg と同じ値の名前。OutputPageNo は簡便計算と洪水吐の画面も読み書きする）
         Public Sub SetIniDataToReg(ByVal keisu() As ClsBo2Data.ClsEturyuSekiParam, ByVal kasenKeisanFlag As Integer, ByVal circleFlag As Integer)
             Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(IniSetteiKey)
             Dim 書く = Sub(name As String, value As Object) key.SetValue(name, Convert.ToString(value, Globalization.CultureInfo.InvariantCulture))
