@@ -62,7 +62,7 @@ Partial Public Class ClassBO2Calc
                 Case True
                     ' The value from et is used only when the depth is above the opening top; the
                     ' lower branches replace it with 0.6.
-                    BB22 = CDbl(et(d, k, zDL))
+                    BB22 = et(d, k, zDL)
                     If d <= k Then
                         BB22 = 0.6
                         zQH1 = 0.0#
@@ -364,7 +364,7 @@ Partial Public Class ClassBO2Calc
 
                 Dim dt As Double = Y0 - b
                 Dim dm As Double = HoryuInputData.HoryuLevel - b
-                IaUD = CDbl(et(dt, dm, zDL))
+                IaUD = et(dt, dm, zDL)
                 ' The regime is chosen from the depth over the crest, and the formulas below use
                 ' the head over the crest or over the opening centre.
                 If dt <= dm Then

@@ -193,7 +193,7 @@ Partial Public Class ClassBO2Calc
                     dt2 = IntegrateFlow(dhLow, dhoryuBL, dhoryuC3)
                     ' Linear blend from dt2 toward the full-orifice flow at dhHigh. The band width
                     ' dhHigh - dhLow is 0.8 × HoryuBL.
-                    dt1 = CType((dhoryuC1 * drr * Math.Sqrt(2 * Gravity * (dhHigh - 0.5 * dhoryuBL)) - dt2) / (dhHigh - dhLow) * (dc1l - dhLow) + dt2, Double)
+                    dt1 = (dhoryuC1 * drr * Math.Sqrt(2 * Gravity * (dhHigh - 0.5 * dhoryuBL)) - dt2) / (dhHigh - dhLow) * (dc1l - dhLow) + dt2
             End Select
         ElseIf (horyuData.HoryuLevel < outerLevel) And (outerLevel <= horyuData.HoryuLevel + dhoryuBL) Then
             Select Case dc1l
@@ -227,7 +227,7 @@ Partial Public Class ClassBO2Calc
                     ' Blend across the dhMid to dhHigh band, which is 0.6 × HoryuBL wide, weighted
                     ' by dc1l - dhMid. At dc1l = dhMid the result is dt2, and at dhHigh it is the
                     ' full-orifice value.
-                    dt1 = CType((dhoryuC1 * drr * Math.Sqrt(2 * Gravity * dl) - dt2) / (dhHigh - dhMid) * (dc1l - dhMid) + dt2, Double)
+                    dt1 = (dhoryuC1 * drr * Math.Sqrt(2 * Gravity * dl) - dt2) / (dhHigh - dhMid) * (dc1l - dhMid) + dt2
                 End Select
         ElseIf (horyuData.HoryuLevel + dhoryuBL) <= outerLevel Then
             Select Case dc1l
@@ -249,7 +249,7 @@ Partial Public Class ClassBO2Calc
                     If dl < 0 Then
                         dl = 0
                     End If
-                    dt1 = CType((dhoryuC1 * drr * Math.Sqrt(2 * Gravity * dl) - dt2) / (dhHigh - dhMid) * (dc1l - dhMid) + dt2, Double)
+                    dt1 = (dhoryuC1 * drr * Math.Sqrt(2 * Gravity * dl) - dt2) / (dhHigh - dhMid) * (dc1l - dhMid) + dt2
             End Select
         End If
 
