@@ -14,7 +14,7 @@ Partial Public Class ClassBO2Calc
     Private Shared HoryuEnabled As Boolean
     Private Shared PumpStateFlags(6 - 1) As Boolean
     Private Shared ConvergedFlag As Boolean
-    Private Shared StorageVolume As Double
+    Private Shared DownstreamLevel As Double
     Private Shared ElapsedTicks As Long
     Private Shared SegmentIndex As Integer
     Private Shared StepIndex As Integer

@@ -217,8 +217,8 @@ Partial Public Class ClassBO2Calc
 
 
     ''' <summary>
-    ''' Same regimes as CalcSubmergedFlow, with StorageVolume as the downstream level. Mode 1
-    ''' applies only while StorageVolume is below the crest.
+    ''' Same regimes as CalcSubmergedFlow, with DownstreamLevel as the level downstream. Mode 1
+    ''' applies only while DownstreamLevel is below the crest.
     ''' </summary>
     Private Shared Function CalcFlowByMode(ByVal Y0 As Double, ByVal HoryuInputData As ClsHoryuInputData, ByVal b As Double, ByRef IaUD As Double, Optional ByVal flg1 As Integer = 0) As Double
 
@@ -230,17 +230,17 @@ Partial Public Class ClassBO2Calc
         Dim eA As Double = Y0 - HoryuInputData.HoryuLevel
         Dim zQH1 As Double = 1.2 * zDL
         Dim zdL0 As Double = 1.8 * zDL
-        Dim zdd0 As Double = Y0 - StorageVolume
+        Dim zdd0 As Double = Y0 - DownstreamLevel
 
         IaUD = HoryuInputData.HoryuC1
         ' IaUD is already set to HoryuC1 at this point, so it is valid even when the function
         ' returns 0.
-        If Y0 <= StorageVolume Or eA <= 0.0# Then Exit Function
+        If Y0 <= DownstreamLevel Or eA <= 0.0# Then Exit Function
         ' A downstream level at or above the crest always forces mode 0.
-        If StorageVolume >= HoryuInputData.HoryuLevel Then flg1 = 0
+        If DownstreamLevel >= HoryuInputData.HoryuLevel Then flg1 = 0
         Select Case flg1
             Case 0
-                If StorageVolume <= HoryuInputData.HoryuLevel Then
+                If DownstreamLevel <= HoryuInputData.HoryuLevel Then
                     Select Case eA
                         Case Is <= 0.0#
                             Exit Function
@@ -259,7 +259,7 @@ Partial Public Class ClassBO2Calc
                             CC22 = HoryuInputData.HoryuC2
 
                             Dim ee0 As Double = Y0 - HoryuInputData.HoryuLevel
-                            Dim ee1 As Double = StorageVolume - HoryuInputData.HoryuLevel
+                            Dim ee1 As Double = DownstreamLevel - HoryuInputData.HoryuLevel
                             Dim zDL2 As Double = zDL
 
                             Dim zBL0 As Double = HoryuInputData.HoryuLen
@@ -320,28 +320,28 @@ Partial Public Class ClassBO2Calc
 
                         Case 1
 
-                            ' Here zdd0 still holds its initial value Y0 - StorageVolume, which
+                            ' Here zdd0 still holds its initial value Y0 - DownstreamLevel, which
                             ' the fully drowned cases use.
-                            If HoryuInputData.HoryuLevel < StorageVolume And StorageVolume <= HoryuInputData.HoryuLevel + zDL Then
+                            If HoryuInputData.HoryuLevel < DownstreamLevel And DownstreamLevel <= HoryuInputData.HoryuLevel + zDL Then
                                 Select Case eA
                                     Case Is <= 0.0#
                                         Exit Function
                                     Case Is <= zQH1
-                                        zdd0 = Y0 - StorageVolume
+                                        zdd0 = Y0 - DownstreamLevel
                                         d = 0.6 * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
                                     Case Is >= zdL0
-                                        zdd0 = Y0 - (StorageVolume + HoryuInputData.HoryuLevel + zDL) / 2.0#
+                                        zdd0 = Y0 - (DownstreamLevel + HoryuInputData.HoryuLevel + zDL) / 2.0#
                                         d = IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
                                     Case Else
-                                        zdd0 = HoryuInputData.HoryuLevel + zQH1 - StorageVolume
+                                        zdd0 = HoryuInputData.HoryuLevel + zQH1 - DownstreamLevel
                                         If zdd0 < 0.0# Then zdd0 = 0.0#
                                         Dim hq As Double = IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
-                                        zdd0 = HoryuInputData.HoryuLevel + zdL0 - (StorageVolume + HoryuInputData.HoryuLevel + zDL) / 2.0#
+                                        zdd0 = HoryuInputData.HoryuLevel + zdL0 - (DownstreamLevel + HoryuInputData.HoryuLevel + zDL) / 2.0#
                                         If zdd0 < 0.0# Then zdd0 = 0.0#
                                         d = (IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0) - hq) / (zdL0 - zQH1) * (eA - zQH1) + hq
                                 End Select
 
-                            ElseIf HoryuInputData.HoryuLevel + zDL < StorageVolume Then
+                            ElseIf HoryuInputData.HoryuLevel + zDL < DownstreamLevel Then
                                 Select Case eA
                                     Case Is <= 0.0#
                                         Exit Function
@@ -350,10 +350,10 @@ Partial Public Class ClassBO2Calc
                                     Case Is >= zdL0
                                         d = IaUD * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
                                     Case Else
-                                        zdd0 = HoryuInputData.HoryuLevel + zQH1 - StorageVolume
+                                        zdd0 = HoryuInputData.HoryuLevel + zQH1 - DownstreamLevel
                                         If zdd0 < 0.0# Then zdd0 = 0.0#
                                         Dim hq As Double = 0.6 * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0)
-                                        zdd0 = HoryuInputData.HoryuLevel + zdL0 - StorageVolume
+                                        zdd0 = HoryuInputData.HoryuLevel + zdL0 - DownstreamLevel
                                         If zdd0 < 0.0# Then zdd0 = 0.0#
                                         d = (0.6 * zDL * zB2 * Math.Sqrt(2.0# * Gravity * zdd0) - hq) / (zdL0 - zQH1) * (eA - zQH1) + hq
                                 End Select

@@ -459,10 +459,10 @@ Partial Public Class ClassBO2Calc
                         ' timeStep 1 adds 3 × 1 × 60 = 180.
                         volume = prevVolume + ((prevSideQ + sideQ) / 2.0#) * timeStep * 60
                         If volume < 0.0 Then volume = 0.0#
-                        ' With ConvergedFlag set, the river level is stored in StorageVolume
+                        ' With ConvergedFlag set, the river level is stored in DownstreamLevel
                         ' and written to each record as RiverLevel. Otherwise its earlier
                         ' value is recorded.
-                        If ClassBO2Calc.ConvergedFlag = True Then ClassBO2Calc.StorageVolume = riverLevel
+                        If ClassBO2Calc.ConvergedFlag = True Then ClassBO2Calc.DownstreamLevel = riverLevel
                         ' Seepage and outlet flows use pondLevel from the previous pass or
                         ' step, not the volume just computed. The level is updated only after
                         ' the loss is subtracted.
@@ -501,7 +501,7 @@ Partial Public Class ClassBO2Calc
                         record.PondH = pondLevel
                         record.PondS = pondArea
                         record.PondV = volume
-                        record.RiverLevel = ClassBO2Calc.StorageVolume
+                        record.RiverLevel = ClassBO2Calc.DownstreamLevel
                         ' qi - sideQ equals qGuess, so the profile starts at section 0
                         ' carrying the guessed discharge.
                         Dim sectionFlow As Double = qi - sideQ
