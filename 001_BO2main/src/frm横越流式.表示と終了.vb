@@ -232,12 +232,7 @@ Partial Public Class frm横越流式
                 AppGlobals.Bo2data.JobName = Me.TextBox1.Text
                 AppGlobals.Bo2data.CompanyName = Me.TextBox2.Text
 
-                ' Empty or non-numeric text keeps the current print interval, and the save
-                ' below is still reached.
-                Dim printInterval As Double
-                If Double.TryParse(Me.TextBox3.Text, printInterval) Then
-                    AppGlobals.Bo2data.prnIntervalTime = printInterval
-                End If
+                If IsNumeric(Me.TextBox3.Text) Then AppGlobals.Bo2data.prnIntervalTime = CDbl(Me.TextBox3.Text)
                 AppGlobals.SaveBo2Data(True)
                 _dataModified = False
                 AppGlobals.JobDataChangeFlag = False
