@@ -590,6 +590,7 @@ Partial Public Class frm横越流式_結果印刷
             If System.Runtime.InteropServices.Marshal.IsComObject(workbookSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
             If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
             If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            excelApp = Nothing
 
             Return True
 
@@ -640,6 +641,7 @@ Partial Public Class frm横越流式_結果印刷
             If System.Runtime.InteropServices.Marshal.IsComObject(workbookSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbookSheets)
             If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
             If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            excelApp = Nothing
 
             Return True
 
