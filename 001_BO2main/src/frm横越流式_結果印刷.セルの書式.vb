@@ -595,7 +595,7 @@ Partial Public Class frm横越流式_結果印刷
             Return True
 
         Catch exc As Exception
-            Console.WriteLine("ERROR! ->" & exc.Message)
+            MsgBox("ｐｄｆファイル保存中にエラーが発生しました" & vbCrLf & "ERROR! ->" & exc.Message)
         Finally
             If Not excelApp Is Nothing Then
                 Try
@@ -646,7 +646,7 @@ Partial Public Class frm横越流式_結果印刷
             Return True
 
         Catch exc As Exception
-            Console.WriteLine("ERROR! ->" & exc.Message)
+            MsgBox("印刷プレビュー中にエラーが発生しました" & vbCrLf & "ERROR! ->" & exc.Message)
         Finally
             If Not excelApp Is Nothing Then
                 Try
