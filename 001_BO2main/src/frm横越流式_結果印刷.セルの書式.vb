@@ -346,7 +346,7 @@ Partial Public Class frm横越流式_結果印刷
 
                         End If
 
-                    Loop
+                    Loop Until row > bodyEnd
 
                 End If
                 lastRow = _sheet.GetLastNonEmptyRow(NonEmptyItemFlag.Data)
