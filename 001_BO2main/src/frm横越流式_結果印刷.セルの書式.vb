@@ -115,6 +115,7 @@ Partial Public Class frm横越流式_結果印刷
 
 
         Dim sheetCount As Integer
+        Dim defaultRows As Integer = rowsPerPage
         sheetCount = fpSpread1.Sheets.Count
         startPage = 0
         For sheetIndex = 0 To sheetCount - 1
@@ -140,6 +141,7 @@ Partial Public Class frm横越流式_結果印刷
                     _sheet.PrintInfo.FirstPageNumber = startPage
                     _sheet.PrintInfo.Footer = "/c Page:/p / /pc"
 
+                    rowsPerPage = defaultRows
                     Select Case _sheet.SheetName
 
                         Case "横越流堤検討図"
