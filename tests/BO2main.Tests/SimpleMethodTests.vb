@@ -123,8 +123,9 @@ Public Class SimpleMethodTests
         Assert.Equal("時間(分)|ri(mm/hr)|Qi(m3)|Qs(m3)|qo(m3/s)|V(m3)", header)
     End Sub
 
+    ' 許容放流量が数値でないか空のとき、貯留浸透併用（オフサイト）で洪水到達時間が空のとき（降雨継続時間は入力済み）
     <Fact>
-    Public Sub 数値でないか空の許容放流量は入力の確認で断る()
+    Public Sub 数値でないか空の入力は入力の確認で断る()
         Using frm = OpenForm()
             TypeBasicInputs(frm)
             ' 断りのメッセージ（MsgBox）を閉じる
@@ -135,8 +136,16 @@ Public Class SimpleMethodTests
                                           frm.Button1.PerformClick()
                                           Assert.Same(frm.TabPage1, frm.TabControl1.SelectedTab)
                                       Next
-                                  End Sub, Function(f) "").Count
-            Assert.Equal(2, shown)
+                                      frm.TextBox4.Text = "0.125"
+                                      frm.RadioButton3.Checked = True
+                                      frm.RadioButton5.Checked = True
+                                      frm.Sheet2.Cells(1, 0).Text = "浸透"
+                                      frm.Sheet2.Cells(1, 1).Text = "1"
+                                      frm.Sheet2.Cells(1, 2).Text = "0.9"
+                                      frm.Button1.PerformClick()
+                                  End Sub, Function(f) "")
+            Assert.Equal(3, shown.Count)
+            Assert.Contains("洪水到達時間 Tc が未入力です", shown(2))
             Assert.False(AppGlobals.Bo2data.KanbenData.EffectiveData)
             Assert.False(AppGlobals.JobDataChangeFlag)
         End Using
