@@ -239,14 +239,14 @@ Partial Public Class frm横越流式_結果印刷
 
     '貯留浸透併用（オンサイト）：浸透処理区域 V1 と直接流出区域 V2
     Private Sub WriteOnSitePeak(ByVal peakValue1 As Double, ByVal peakTime1 As Long, ByVal peakValue2 As Double, ByVal peakTime2 As Long)
-        WriteKanbenPeak("貯留浸透併用（オフサイト）", "浸透処理区域 V1", peakValue1, peakTime1, 3)
-        WriteKanbenPeak("貯留浸透併用（オフサイト）", "直接流出区域 V2", peakValue2, peakTime2, 5)
+        WriteKanbenPeak("貯留浸透併用（オンサイト）", "浸透処理区域 V1", peakValue1, peakTime1, 3)
+        WriteKanbenPeak("貯留浸透併用（オンサイト）", "直接流出区域 V2", peakValue2, peakTime2, 5)
         WriteKanbenSeries(Math.Max(peakTime1, peakTime2))
     End Sub
 
     '貯留浸透併用（オフサイト）
     Private Sub WriteOffSitePeak(ByVal peakValue As Double, ByVal peakTime As Long)
-        WriteKanbenPeak("貯留浸透併用（オンサイト）", "必要調節容量 V", peakValue, peakTime, 3)
+        WriteKanbenPeak("貯留浸透併用（オフサイト）", "必要調節容量 V", peakValue, peakTime, 3)
     End Sub
 
     Private Sub WriteOffSitePeakTime(ByVal peakTime As Long)

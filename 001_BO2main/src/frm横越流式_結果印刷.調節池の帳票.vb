@@ -176,7 +176,7 @@ Partial Public Class frm横越流式_結果印刷
 						
 						Select Case OnOffSite
 							Case 0
-								Call RemoveSheetByName("貯留浸透併用（オンサイト）")
+								Call RemoveSheetByName("貯留浸透併用（オフサイト）")
 								
 								Call UpdatePrintProgress(1, 3, 0)
 								Call FindPeakValues(PondTmp2, PondTimeTmp2, PondTmp3, PondTimeTmp3)
@@ -187,7 +187,7 @@ Partial Public Class frm横越流式_結果印刷
 								Call UpdatePrintProgress(3, 3, 0)
 								
 							Case 1
-								Call RemoveSheetByName("貯留浸透併用（オフサイト）")
+								Call RemoveSheetByName("貯留浸透併用（オンサイト）")
 								
 								Call UpdatePrintProgress(1, 3, 0)
 								Call WriteOffSitePeak(PondTmp1, PondTimeTmp1)

@@ -98,6 +98,43 @@ Public Class SimpleMethodTests
         End Using
     End Sub
 
+    '貯留浸透併用（表の一行目は直接流出域）：浸透処理区域 1 ha・f = 0.9、オンサイトかオフサイト（site）
+    Private Shared Sub TypeCombinedInputs(ByVal frm As frmその他_簡便計算, ByVal site As RadioButton)
+        frm.RadioButton3.Checked = True
+        site.Checked = True
+        frm.Sheet2.Cells(1, 0).Text = "浸透"
+        frm.Sheet2.Cells(1, 1).Text = "1"
+        frm.Sheet2.Cells(1, 2).Text = "0.9"
+    End Sub
+
+    ' オンサイトは浸透処理区域と直接流出区域の容量を、オフサイトは一つの必要調節容量を、それぞれの方式のシートに書く
+    <Fact>
+    Public Sub 貯留浸透併用は選んだ方式のシートに容量を書く()
+        Try
+            For Each site In {"オンサイト", "オフサイト"}
+                Dim found As String = Nothing
+                Using frm = OpenForm()
+                    TypeBasicInputs(frm)
+                    TypeCombinedInputs(frm, If(site = "オンサイト", frm.RadioButton4, frm.RadioButton5))
+                    frm.TextBox3.Text = "10"
+                    frm.Button1.PerformClick()
+                    Answering(Sub() frm.Button4.PerformClick(),
+                              Function(f)
+                                  Dim prn = TryCast(f, frm横越流式_結果印刷)
+                                  If prn IsNot Nothing AndAlso found Is Nothing Then
+                                      Dim sheets = Enumerable.Range(0, prn.fpSpread1.Sheets.Count).Select(Function(i) prn.fpSpread1.Sheets(i)).Where(Function(sh) sh.SheetName.StartsWith("貯留浸透併用")).ToList()
+                                      found = String.Join("|", sheets.Select(Function(sh) sh.SheetName & ":" & sh.Cells(3, 1).Text))
+                                  End If
+                                  Return ""
+                              End Function)
+                End Using
+                Assert.Equal(If(site = "オンサイト", "貯留浸透併用（オンサイト）:浸透処理区域 V1", "貯留浸透併用（オフサイト）:必要調節容量 V"), found)
+            Next
+        Finally
+            AppGlobals.PrnCalculationKanbenFlag = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub 計算書の時間ごとの表は流入量と浸透量を容量の単位で書く()
         ' CalKanbenMethod の Qi と Qs は流量に 60·t を掛けた t 分間の量
@@ -123,7 +160,7 @@ Public Class SimpleMethodTests
         Assert.Equal("時間(分)|ri(mm/hr)|Qi(m3)|Qs(m3)|qo(m3/s)|V(m3)", header)
     End Sub
 
-    ' 許容放流量が数値でないか空のとき、貯留浸透併用（オフサイト）で洪水到達時間が空のとき（降雨継続時間は入力済み）
+    ' 許容放流量が数値でないか空のとき、貯留浸透併用（オンサイト）で洪水到達時間が空のとき（降雨継続時間は入力済み）
     <Fact>
     Public Sub 数値でないか空の入力は入力の確認で断る()
         Using frm = OpenForm()
@@ -137,11 +174,7 @@ Public Class SimpleMethodTests
                                           Assert.Same(frm.TabPage1, frm.TabControl1.SelectedTab)
                                       Next
                                       frm.TextBox4.Text = "0.125"
-                                      frm.RadioButton3.Checked = True
-                                      frm.RadioButton5.Checked = True
-                                      frm.Sheet2.Cells(1, 0).Text = "浸透"
-                                      frm.Sheet2.Cells(1, 1).Text = "1"
-                                      frm.Sheet2.Cells(1, 2).Text = "0.9"
+                                      TypeCombinedInputs(frm, frm.RadioButton4)
                                       frm.Button1.PerformClick()
                                   End Sub, Function(f) "")
             Assert.Equal(3, shown.Count)
