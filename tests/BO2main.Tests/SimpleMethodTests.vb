@@ -98,7 +98,7 @@ Public Class SimpleMethodTests
         End Using
     End Sub
 
-    '貯留浸透併用（表の一行目は直接流出域）：浸透処理区域 1 ha・f = 0.9、オンサイトかオフサイト（site）
+    '貯留浸透併用：直接流出域（TypeBasicInputs）に加えて浸透処理区域 1 ha・f = 0.9、方式は site（オンサイトかオフサイト）
     Private Shared Sub TypeCombinedInputs(ByVal frm As frmその他_簡便計算, ByVal site As RadioButton)
         frm.RadioButton3.Checked = True
         site.Checked = True
